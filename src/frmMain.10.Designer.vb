@@ -1,0 +1,53 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rtbRX_Group_1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents cmbSQType_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents rtbTX_RAN_1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDestID_1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents cmbTXCallType_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents tlpNXDNparms As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblTXCallType As System.Windows.Forms.Label
+    Friend WithEvents lblDestID As System.Windows.Forms.Label
+    Friend WithEvents lblNXDNparmsCH As System.Windows.Forms.Label
+    Friend WithEvents lblRX_RAN As System.Windows.Forms.Label
+    Friend WithEvents lblRX_Group As System.Windows.Forms.Label
+    Friend WithEvents lblSQType As System.Windows.Forms.Label
+    Friend WithEvents lblTX_RAN As System.Windows.Forms.Label
+    Friend WithEvents tlpNXDNparms_CH4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents cmbTX_Encrypt_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblNXDNparmsCH_4 As System.Windows.Forms.Label
+    Friend WithEvents rtbRX_RAN_4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbRX_Group_4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents cmbSQType_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents rtbTX_RAN_4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDestID_4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents cmbTXCallType_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblGenUnitID As System.Windows.Forms.Label
+    Friend WithEvents tlpNXDNparms_CH3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents cmbTX_Encrypt_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblNXDNparmsCH_3 As System.Windows.Forms.Label
+    Friend WithEvents rtbRX_RAN_3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbRX_Group_3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents cmbSQType_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents rtbTX_RAN_3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDestID_3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents cmbTXCallType_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents tpEncryption As System.Windows.Forms.TabPage
+    Friend WithEvents lblKeyTag As System.Windows.Forms.Label
+    Friend WithEvents lblKeyReceive As System.Windows.Forms.Label
+    Friend WithEvents rtbKeyTag As System.Windows.Forms.RichTextBox
+    Friend WithEvents cmdZeroKeyData As System.Windows.Forms.Button
+    Friend WithEvents dgvKeyData As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvKeyDataKeyNumb As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvKeyDataKey As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvKeyDataKeyTag As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvcolKeyData As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmbKeyReceive As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdEntKeyData As System.Windows.Forms.Button
+    Friend WithEvents tpAnalogOpt As System.Windows.Forms.TabPage
+    Friend WithEvents tlpAnalogparms_CH3 As System.Windows.Forms.TableLayoutPanel
+    Public WithEvents chkTx300HzHPF_CH3 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblAnalogparms_CH3 As System.Windows.Forms.Label
+End Class

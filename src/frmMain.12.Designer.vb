@@ -1,0 +1,56 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rbRXDE As System.Windows.Forms.RadioButton
+    Friend WithEvents gbTXPreEmphasis As System.Windows.Forms.GroupBox
+    Friend WithEvents rbTXFlat As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTXPre As System.Windows.Forms.RadioButton
+    Friend WithEvents gbRXGN As System.Windows.Forms.GroupBox
+    Friend WithEvents hsRXGN As System.Windows.Forms.HScrollBar
+    Friend WithEvents rtbRXGN As System.Windows.Forms.RichTextBox
+    Friend WithEvents gbLoSqSet As System.Windows.Forms.GroupBox
+    Friend WithEvents hsLoSqSet As System.Windows.Forms.HScrollBar
+    Friend WithEvents lbLoSq As System.Windows.Forms.Label
+    Friend WithEvents rtbLoSqSet As System.Windows.Forms.RichTextBox
+    Friend WithEvents gbCDLogicLvl As System.Windows.Forms.GroupBox
+    Friend WithEvents rbCarDetLo As System.Windows.Forms.RadioButton
+    Friend WithEvents rbCarDetHi As System.Windows.Forms.RadioButton
+    Friend WithEvents gbSQEnabled As System.Windows.Forms.GroupBox
+    Friend WithEvents rbSQ_En_Off As System.Windows.Forms.RadioButton
+    Friend WithEvents rbSQ_En_On As System.Windows.Forms.RadioButton
+    Friend WithEvents gbHiSq As System.Windows.Forms.GroupBox
+    Friend WithEvents hsHiSq As System.Windows.Forms.HScrollBar
+    Friend WithEvents lblHiSq As System.Windows.Forms.Label
+    Friend WithEvents rtbHiSq As System.Windows.Forms.RichTextBox
+    Friend WithEvents tpAlignment As System.Windows.Forms.TabPage
+    Friend WithEvents tcAlign As System.Windows.Forms.TabControl
+    Friend WithEvents tpDevBal As System.Windows.Forms.TabPage
+    Friend WithEvents pnlDevBal As System.Windows.Forms.Panel
+    Friend WithEvents tlpDevBal As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents rtbMODBALCh4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbMODBALCh3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbMODBALCh2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbMODBALCh1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevSCh4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevACh4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevACh3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevACh2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevACh1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevSCh3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevNCh4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevNCh3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevNCh2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevNCh1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents rtbDevSCh2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDevSCh1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents lblDevSCh As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents gbRXOffset As System.Windows.Forms.GroupBox
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rtbPWRHCh2 As System.Windows.Forms.RichTextBox
+    Public WithEvents chkBCLTxInhibitCH2 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblPerChVal As System.Windows.Forms.Label
+    Public WithEvents chkBCLTxInhibitCH1 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblBCLTxInhibit As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents rtbPWRHCh1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbPWRHCh3 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbPWRHCh4 As System.Windows.Forms.RichTextBox
+    Friend WithEvents lblPerChVal2 As System.Windows.Forms.Label
+    Friend WithEvents gbTXTimeOutTimer As System.Windows.Forms.GroupBox
+    Friend WithEvents rtbTXTimeOut As System.Windows.Forms.RichTextBox
+    Friend WithEvents lblTXTimeOut As System.Windows.Forms.Label
+    Friend WithEvents rbTXTimerOff As System.Windows.Forms.RadioButton
+    Friend WithEvents rbTXTimerOn As System.Windows.Forms.RadioButton
+    Friend WithEvents gbCOMNHIPWR As System.Windows.Forms.GroupBox
+    Friend WithEvents hsCOMNHIPWR As System.Windows.Forms.HScrollBar
+    Friend WithEvents rtbCOMNHIPWR As System.Windows.Forms.RichTextBox
+    Friend WithEvents gbTestPin As System.Windows.Forms.GroupBox
+    Friend WithEvents rbPTT_Pol_Lo As System.Windows.Forms.RadioButton
+    Friend WithEvents rbPTT_Pol_Hi As System.Windows.Forms.RadioButton
+    Friend WithEvents gbRedLed As System.Windows.Forms.GroupBox
+    Friend WithEvents rbTX As System.Windows.Forms.RadioButton
+    Friend WithEvents rbRdOff As System.Windows.Forms.RadioButton
+    Friend WithEvents gbGreenLed As System.Windows.Forms.GroupBox
+    Friend WithEvents rbRXData As System.Windows.Forms.RadioButton
+    Friend WithEvents rbCarDet As System.Windows.Forms.RadioButton
+    Friend WithEvents rbPowerOn As System.Windows.Forms.RadioButton
+    Friend WithEvents rbGrOFF As System.Windows.Forms.RadioButton
+    Friend WithEvents rbRXSynthLock As System.Windows.Forms.RadioButton
+    Friend WithEvents tpNXDN As System.Windows.Forms.TabPage
+    Friend WithEvents tlpNXDNparms_CH2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents cmbTX_Encrypt_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblNXDNparmsCH_2 As System.Windows.Forms.Label
+    Friend WithEvents rtbRX_RAN_2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbRX_Group_2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents cmbSQType_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents rtbTX_RAN_2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtbDestID_2 As System.Windows.Forms.RichTextBox
+    Friend WithEvents cmbTXCallType_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents rtbGenUnitID As System.Windows.Forms.RichTextBox
+    Friend WithEvents tlpNXDNparms_CH1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents cmbTX_Encrypt_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblNXDNparmsCH_1 As System.Windows.Forms.Label
+    Friend WithEvents rtbRX_RAN_1 As System.Windows.Forms.RichTextBox
+End Class
