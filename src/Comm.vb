@@ -1916,10 +1916,10 @@ Again:
         cnt = cnt + 1
         frmMain.SerialPort1.Write(Out)
         Thread.Sleep(100)
-        work = Timer
+        work = DateAndTime.Timer
         Do
             radiocnt = frmMain.SerialPort1.BytesToRead
-            TimeIsUp = Timer
+            TimeIsUp = DateAndTime.Timer
         Loop Until radiocnt >= Count Or TimeIsUp > work + WaitTime
         ' radiobuf has radiocnt + 1 elements. The unused last one stays 0 and is appended, so Echo
         ' is one character longer than the bytes read.
@@ -1966,10 +1966,10 @@ Again:
         cnt = cnt + 1
         frmMain.SerialPort1.Write(Out)
         Thread.Sleep(100)
-        work = Timer
+        work = DateAndTime.Timer
         Do
             radiocnt = frmMain.SerialPort1.BytesToRead
-            TimeIsUp = Timer
+            TimeIsUp = DateAndTime.Timer
         Loop Until radiocnt >= Count Or TimeIsUp > work + WaitTime
         Dim radiobuf(radiocnt) As Byte
         'padding So there is a loss of the last character
@@ -2009,7 +2009,7 @@ done:
 
         cmdlen = Len(Cmd)
         Dim t As Single
-        t = Timer
+        t = DateAndTime.Timer
         ThisChar = 1
         Do
             Ch = Mid(Cmd, ThisChar, 1)
@@ -2025,7 +2025,7 @@ done:
             Else
                 Thread.Sleep(50)
             End If
-        Loop Until ThisChar > cmdlen - 1 Or Timer >= t + 4
+        Loop Until ThisChar > cmdlen - 1 Or DateAndTime.Timer >= t + 4
         Ch = Mid(Cmd, ThisChar, 1)
 
         SendChar(Ch, 200)
@@ -2108,10 +2108,10 @@ done:
         frmMain.SerialPort1.DiscardOutBuffer()
         frmMain.SerialPort1.Write(Out)
 
-        work = Timer
+        work = DateAndTime.Timer
         Do
             radiocount = frmMain.SerialPort1.BytesToRead
-            TimeIsUp = Timer
+            TimeIsUp = DateAndTime.Timer
         Loop Until radiocount >= count Or TimeIsUp > work + waittime
         radiocount = frmMain.SerialPort1.BytesToRead
         ' With count = 0 the call always goes on, even if nothing arrived.

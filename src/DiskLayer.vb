@@ -115,8 +115,8 @@ Module DiskLayer
             ' Passwords are cleared as soon as a file is chosen, even if its tag then fails.
             StoredPW = ""
             LastPW = ""
-            SaveFileDialog2.InitialDirectory = Path.GetDirectoryName(OpenFileDialog2.FileName)
-            OpenFileDialog2.InitialDirectory = Path.GetDirectoryName(OpenFileDialog2.FileName)
+            SaveFileDialog2.InitialDirectory = System.IO.Path.GetDirectoryName(OpenFileDialog2.FileName)
+            OpenFileDialog2.InitialDirectory = System.IO.Path.GetDirectoryName(OpenFileDialog2.FileName)
             FileName = OpenFileDialog2.FileName
 
             Using br As BinaryReader = New BinaryReader(File.Open(FileName, FileMode.Open))

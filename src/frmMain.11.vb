@@ -151,7 +151,7 @@ Partial Public Class frmMain
             End If
         End If
         ' A remembered save name is kept only if it ends in CFG.
-        If UCase(Right(SaveFileDialog1.FileName, 3)) <> "CFG" Then
+        If UCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 3)) <> "CFG" Then
             SaveFileDialog1.FileName = ""
         End If
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then

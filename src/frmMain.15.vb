@@ -38,7 +38,7 @@ StartUpgrade:
             If Result = DialogResult.OK Then 'The user clicks "OK" in the Open-File dialog box
 
                 If fWareName = "" Then
-                    OFD.InitialDirectory = Path.GetDirectoryName(OFD.FileName)
+                    OFD.InitialDirectory = System.IO.Path.GetDirectoryName(OFD.FileName)
                     FileName = OFD.FileName
                 Else
                     FileName = fWareName
@@ -226,7 +226,7 @@ AbortUpgrade:
         If Result = DialogResult.OK Then 'The user clicks "OK" in the Open-File dialog box
 
             If fWareName = "" Then
-                OFD.InitialDirectory = Path.GetDirectoryName(OFD.FileName)
+                OFD.InitialDirectory = System.IO.Path.GetDirectoryName(OFD.FileName)
                 FileName = OFD.FileName
             Else
                 FileName = fWareName
@@ -363,7 +363,7 @@ Next2:
         If Result = DialogResult.OK Then 'The user clicks "OK" in the Open-File dialog box
 
             If fWareName = "" Then
-                OFD.InitialDirectory = Path.GetDirectoryName(OFD.FileName)
+                OFD.InitialDirectory = System.IO.Path.GetDirectoryName(OFD.FileName)
                 FileName = OFD.FileName
             Else
                 FileName = fWareName

@@ -485,9 +485,9 @@ Partial Public Class frmMain
             End Select
 
 
-        ElseIf tcMainIndex = 5 Then
+        ElseIf tcMainIndex = 6 Then
 
-            ' Runs when the tab being left has index 5 and the tab being entered is not Alignment.
+            ' Runs when the tab being left has index 6 (Alignment) and the tab being entered is not Alignment.
             If tcAlignIndex = 1 Then
 
                 If cmbPwrTblFreq.SelectedIndex <> LastFreq + 1 And cmbPwrTblPwrLvl.SelectedIndex <> LastPower + 1 Then

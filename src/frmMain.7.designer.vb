@@ -536,6 +536,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.panSplash)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "frmMain"
         Me.Text = "Form1"

@@ -3,7 +3,6 @@ Imports OBVOMEX.types
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
 
     'sets the tag, checks for errors and enters it into the transmitter if no error
 #Region "Set Tag Text"
