@@ -1,0 +1,44 @@
+/* ptyshim.c: stand-in for a serial port's modem lines, preloaded (LD_PRELOAD) into the program
+ * under Mono. On a pseudo-terminal it answers the ioctls that only a real serial port knows
+ * (modem lines: CTS, DSR and CD held, DTR and RTS kept as set; serial info for custom speeds)
+ * and passes every other call through to libc. */
+#define _GNU_SOURCE
+#include <dlfcn.h>
+#include <stdarg.h>
+#include <string.h>
+#include <sys/ioctl.h>
+#include <sys/stat.h>
+#include <sys/sysmacros.h>
+#include <linux/serial.h>
+
+static int lines = TIOCM_DTR | TIOCM_RTS;
+
+static int is_pty(int fd)
+{
+    struct stat st;
+    return fstat(fd, &st) == 0 && S_ISCHR(st.st_mode) && major(st.st_rdev) >= 136 && major(st.st_rdev) <= 143;
+}
+
+int ioctl(int fd, unsigned long request, ...)
+{
+    static int (*real_ioctl)(int, unsigned long, ...);
+    va_list ap;
+    void *arg;
+
+    va_start(ap, request);
+    arg = va_arg(ap, void *);
+    va_end(ap);
+    if (!real_ioctl)
+        real_ioctl = (int (*)(int, unsigned long, ...))dlsym(RTLD_NEXT, "ioctl");
+    if (is_pty(fd)) {
+        switch (request) {
+        case TIOCMGET: *(int *)arg = lines | TIOCM_CTS | TIOCM_DSR | TIOCM_CD; return 0;
+        case TIOCMSET: lines = *(int *)arg; return 0;
+        case TIOCMBIS: lines |= *(int *)arg; return 0;
+        case TIOCMBIC: lines &= ~*(int *)arg; return 0;
+        case TIOCGSERIAL: memset(arg, 0, sizeof(struct serial_struct)); return 0;
+        case TIOCSSERIAL: return 0;
+        }
+    }
+    return real_ioctl(fd, request, arg);
+}

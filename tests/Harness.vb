@@ -1,0 +1,85 @@
+' Test harness: the radio stand-in on COM1 in a folder of its own, and frmMain on one UI thread
+' (the program's modules reach the form as My.Forms.frmMain, which is per thread). Message boxes
+' are answered from Answers (default OK) and their texts kept in Messages.
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Module Harness
+    Public Radio As RadioStandIn.Radio
+    Public Form As OBVOMEX.frmMain
+    Public Folder As String
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public Files As New Queue(Of String)
+    Private ReadOnly ready As New ManualResetEvent(False)
+
+    Public Sub Start()
+        If Form IsNot Nothing Then Return
+        Folder = IO.Path.Combine(IO.Path.GetTempPath(), "obvomex-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(Folder)
+        Environment.CurrentDirectory = Folder
+        Dim stubs As String = IO.Path.Combine(AppContext.BaseDirectory, "../../../../stubs/default.cfg")
+        Radio = New RadioStandIn.Radio(1, Folder, stubs, IO.Path.Combine(Folder, "saved.cfg"))
+        Radio.Start()
+        OBVOMEX.Globals.MyPath = Folder
+        Dim ui As New Thread(
+            Sub()
+                Dim closer As New Windows.Forms.Timer With {.Interval = 150}
+                AddHandler closer.Tick, AddressOf Answer
+                closer.Start()
+                Form = OBVOMEX.My.MyProject.Forms.frmMain
+                AddHandler Form.Shown, Sub() ready.Set()
+                Application.Run(Form)
+            End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        ready.WaitOne(120000)
+    End Sub
+
+    ' Runs work on the UI thread, as a click would.
+    Public Function UI(Of T)(work As Func(Of T)) As T
+        Return CType(Form.Invoke(work), T)
+    End Function
+
+    Public Sub UI(work As Action)
+        Form.Invoke(work)
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs)
+        For Each f As Windows.Forms.Form In Application.OpenForms.Cast(Of Windows.Forms.Form)().ToList()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Messages.Add(CStr(text?.GetValue(f)))
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            End If
+        Next
+    End Sub
+
+    ' Calls a private handler of the form by name, as the control's event would.
+    Public Sub Click(handler As String)
+        UI(Sub() Invoke(Form, handler))
+    End Sub
+
+    ' Programmer Configuration: the dialog's Test, then OK.
+    Public Sub Configure()
+        Start()
+        UI(Sub()
+               Dim dialog = OBVOMEX.My.MyProject.Forms.diaProgCfg
+               dialog.Show()
+               Invoke(dialog, "cmdTest_Click")
+               Invoke(dialog, "OK_Button_Click")
+           End Sub)
+    End Sub
+
+    Private Sub Invoke(target As Object, handler As String)
+        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, {target, EventArgs.Empty})
+    End Sub
+
+    ' Reads the radio: the splash's Read Radio the first time, after that the toolbar button.
+    Public Sub ReadRadio()
+        If Not UI(Function() Form.cmdProgRadio.Enabled) Then Configure()
+        Click(If(UI(Function() Form.panSplash.Visible), "cmdProgRadio_Click", "cmdReadRadio_Click"))
+    End Sub
+End Module
