@@ -1315,7 +1315,7 @@ oops:
                         FreqToolTipText = "VHF 160 0-Band, "
                     End If
                 Else
-                    TEMP = Chr(EEModelNum(0))
+                    TEMP = Chr(EEModelNum(1))
                     Model = Model & TEMP
                     If HighPower Then
                         FreqToolTipText = "VHF 165 " & TEMP & "-Band "

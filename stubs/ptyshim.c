@@ -1,9 +1,12 @@
 /* ptyshim.c: stand-in for a serial port's modem lines, preloaded (LD_PRELOAD) into the program
  * under Mono. On a pseudo-terminal it answers the ioctls that only a real serial port knows
  * (modem lines: CTS, DSR and CD held, DTR and RTS kept as set; serial info for custom speeds)
- * and passes every other call through to libc. */
+ * and a read that waits forever on an empty line gets an empty read at once, as a Windows serial
+ * port gives it (the program reads BytesToRead bytes, also when that is 0); every other call is
+ * passed through to libc. */
 #define _GNU_SOURCE
 #include <dlfcn.h>
+#include <poll.h>
 #include <stdarg.h>
 #include <string.h>
 #include <sys/ioctl.h>
@@ -41,4 +44,21 @@ int ioctl(int fd, unsigned long request, ...)
         }
     }
     return real_ioctl(fd, request, arg);
+}
+
+int poll(struct pollfd *fds, nfds_t nfds, int timeout)
+{
+    static int (*real_poll)(struct pollfd *, nfds_t, int);
+    int n;
+
+    if (!real_poll)
+        real_poll = (int (*)(struct pollfd *, nfds_t, int))dlsym(RTLD_NEXT, "poll");
+    if (nfds != 1 || timeout >= 0 || fds[0].events != POLLIN || !is_pty(fds[0].fd))
+        return real_poll(fds, nfds, timeout);
+    n = real_poll(fds, nfds, 0);
+    if (n == 0) {
+        fds[0].revents = POLLIN;
+        n = 1;
+    }
+    return n;
 }

@@ -9,9 +9,11 @@ Module Harness
     Public Radio As RadioStandIn.Radio
     Public Form As OBVOMEX.frmMain
     Public Folder As String
+    Public DefaultImage As String = IO.Path.Combine(AppContext.BaseDirectory, "../../../../stubs/default.cfg")
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
-    Public Files As New Queue(Of String)
+    Public SplashAtStart As Boolean
+    Public PortsAtStart As List(Of String)
     Private ReadOnly ready As New ManualResetEvent(False)
 
     Public Sub Start()
@@ -19,11 +21,10 @@ Module Harness
         Folder = IO.Path.Combine(IO.Path.GetTempPath(), "obvomex-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(Folder)
         Environment.CurrentDirectory = Folder
-        Dim stubs As String = IO.Path.Combine(AppContext.BaseDirectory, "../../../../stubs/default.cfg")
-        Radio = New RadioStandIn.Radio(1, Folder, stubs, IO.Path.Combine(Folder, "saved.cfg"))
+        Radio = New RadioStandIn.Radio(1, Folder, DefaultImage, IO.Path.Combine(Folder, "saved.cfg"))
         Radio.Start()
         OBVOMEX.Globals.MyPath = Folder
-        Dim ui As New Thread(
+        Dim uiThread As New Thread(
             Sub()
                 Dim closer As New Windows.Forms.Timer With {.Interval = 150}
                 AddHandler closer.Tick, AddressOf Answer
@@ -32,10 +33,12 @@ Module Harness
                 AddHandler Form.Shown, Sub() ready.Set()
                 Application.Run(Form)
             End Sub)
-        ui.SetApartmentState(ApartmentState.STA)
-        ui.IsBackground = True
-        ui.Start()
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.IsBackground = True
+        uiThread.Start()
         ready.WaitOne(120000)
+        SplashAtStart = UI(Function() Form.panSplash.Visible)
+        PortsAtStart = UI(Function() OBVOMEX.My.MyProject.Forms.diaProgCfg.cbComPorts.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToList())
     End Sub
 
     ' Runs work on the UI thread, as a click would.
@@ -47,11 +50,13 @@ Module Harness
         Form.Invoke(work)
     End Sub
 
+    ' Answers the modal window that is up: a message box, a dialog or a file dialog (whose file
+    ' name the test sets beforehand).
     Private Sub Answer(sender As Object, e As EventArgs)
         For Each f As Windows.Forms.Form In Application.OpenForms.Cast(Of Windows.Forms.Form)().ToList()
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+            If f.Modal AndAlso f.Visible Then
                 Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                Messages.Add(CStr(text?.GetValue(f)))
+                Messages.Add(f.Text & ": " & CStr(text?.GetValue(f)))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
             End If
         Next
@@ -77,9 +82,15 @@ Module Harness
         target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, {target, EventArgs.Empty})
     End Sub
 
-    ' Reads the radio: the splash's Read Radio the first time, after that the toolbar button.
+    ' Reads the radio from the splash's Read Radio, once; the port is open after it, as the
+    ' splash leaves it.
     Public Sub ReadRadio()
+        Start()
+        If Not UI(Function() Form.panSplash.Visible) Then
+            UI(Sub() If Not Form.SerialPort1.IsOpen Then OBVOMEX.SetSerialPort(OBVOMEX.Globals.ComSpeed))
+            Return
+        End If
         If Not UI(Function() Form.cmdProgRadio.Enabled) Then Configure()
-        Click(If(UI(Function() Form.panSplash.Visible), "cmdProgRadio_Click", "cmdReadRadio_Click"))
+        Click("cmdProgRadio_Click")
     End Sub
 End Module

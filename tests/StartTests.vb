@@ -2,8 +2,8 @@ Public Class StartTests
     <Fact>
     Public Sub ProgramStartsOnSplashWithPortList()
         Start()
-        Assert.True(UI(Function() Form.panSplash.Visible))
-        Assert.Contains("COM 1", UI(Function() OBVOMEX.My.MyProject.Forms.diaProgCfg.cbComPorts.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToList()))
+        Assert.True(SplashAtStart)
+        Assert.Contains("COM 1", PortsAtStart)
         Assert.Equal({"Frequency", "General", "NXDN", "Encryption", "Analog Ch Options", "Audio", "Alignment", "Radio Usage", "Summary"},
                      UI(Function() Form.tcMain.TabPages.Cast(Of TabPage).Select(Function(p) p.Text).ToArray()))
     End Sub
