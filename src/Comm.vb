@@ -61,37 +61,37 @@ Module Comm
         outBuf(Com_StROMFlags + 1) = EEFlag1_1
         ii = 2
         outBuf(Com_ROMRedLedCntl) = RedLedCntl And 255
-        outBuf(Com_ROMRedLedCntl + 1) = (RedLedCntl And 65280) \ 255
+        outBuf(Com_ROMRedLedCntl + 1) = (RedLedCntl And 65280) \ 256
 
         outBuf(Com_ROMGreenLedCntl) = GreenLedCntl And 255
-        outBuf(Com_ROMGreenLedCntl + 1) = (GreenLedCntl And 65280) \ 255
+        outBuf(Com_ROMGreenLedCntl + 1) = (GreenLedCntl And 65280) \ 256
 
         ii = 3
 
-        outBuf(Com_EETXTOUT + 1) = (TX_TimeOut And 65280) \ 255
+        outBuf(Com_EETXTOUT + 1) = (TX_TimeOut And 65280) \ 256
 
         outBuf(Com_EETXTOUT) = TX_TimeOut And 255
 
 
         '{ DATA32
         ii = 4
-        outBuf(Com_EE_ABAL + 1) = (currAlignmentData.ABALL And 65280) \ 255
+        outBuf(Com_EE_ABAL + 1) = (currAlignmentData.ABALL And 65280) \ 256
         ' 16-bit values are stored low byte first: the low byte goes at the named address and the
         ' high byte at the next one, matching the read side's high * 256 + low.
         outBuf(Com_EE_ABAL) = currAlignmentData.ABALL And 255
-        outBuf(Com_EE_ABAH + 1) = (currAlignmentData.ABALH And 65280) \ 255
+        outBuf(Com_EE_ABAH + 1) = (currAlignmentData.ABALH And 65280) \ 256
         outBuf(Com_EE_ABAH) = currAlignmentData.ABALH And 255
-        outBuf(Com_EE_ADEVL + 1) = (currAlignmentData.ADEVAL And 65280) \ 255
+        outBuf(Com_EE_ADEVL + 1) = (currAlignmentData.ADEVAL And 65280) \ 256
         outBuf(Com_EE_ADEVL) = currAlignmentData.ADEVAL And 255
-        outBuf(Com_EE_ADEVH + 1) = (currAlignmentData.ADEVAH And 65280) \ 255
+        outBuf(Com_EE_ADEVH + 1) = (currAlignmentData.ADEVAH And 65280) \ 256
         outBuf(Com_EE_ADEVH) = currAlignmentData.ADEVAH And 255
-        outBuf(Com_EE_u16AutoDevNLo + 1) = (currAlignmentData.ADEVNL And 65280) \ 255
+        outBuf(Com_EE_u16AutoDevNLo + 1) = (currAlignmentData.ADEVNL And 65280) \ 256
         outBuf(Com_EE_u16AutoDevNLo) = currAlignmentData.ADEVNL And 255
-        outBuf(Com_EE_u16AutoDevNHi + 1) = (currAlignmentData.ADEVNH And 65280) \ 255
+        outBuf(Com_EE_u16AutoDevNHi + 1) = (currAlignmentData.ADEVNH And 65280) \ 256
         outBuf(Com_EE_u16AutoDevNHi) = currAlignmentData.ADEVNH And 255
-        outBuf(Com_EE_u16AutoDevSLo + 1) = (currAlignmentData.ADEVSL And 65280) \ 255
+        outBuf(Com_EE_u16AutoDevSLo + 1) = (currAlignmentData.ADEVSL And 65280) \ 256
         outBuf(Com_EE_u16AutoDevSLo) = currAlignmentData.ADEVSL And 255
-        outBuf(Com_EE_u16AutoDevSHi + 1) = (currAlignmentData.ADEVSH And 65280) \ 255
+        outBuf(Com_EE_u16AutoDevSHi + 1) = (currAlignmentData.ADEVSH And 65280) \ 256
         outBuf(Com_EE_u16AutoDevSHi) = currAlignmentData.ADEVSH And 255
 
         ii = 5
@@ -171,17 +171,17 @@ Module Comm
         ' the global matches what is saved.
         SyncMethod = IIf((RadioData.ModemPrefs.RP_ProtocolCfg And 1) <> 0, True, False)
 
-        outBuf(Com_Ram_SUID + 1) = (RadioData.NXDNPrefs.SUID And 65280) \ 255
+        outBuf(Com_Ram_SUID + 1) = (RadioData.NXDNPrefs.SUID And 65280) \ 256
         outBuf(Com_Ram_SUID) = RadioData.NXDNPrefs.SUID And 255
         ' Four NXDN slots, 8 bytes apart. tmpInt starts at 0 as an unassigned local, so slot 2
         ' writes its group ID at Com_Ram_RXGroupVoice + 16 and its RANs at Com_Ram_RXRAN + 16 and
         ' Com_Ram_TXRAN + 16.
         For iterator = 0 To 3
 
-            outBuf(Com_Ram_RXGroupVoice + 1 + tmpInt) = ((RadioData.NXDNPrefs.RXGroupVoice(iterator) And 65280) \ 255)
+            outBuf(Com_Ram_RXGroupVoice + 1 + tmpInt) = ((RadioData.NXDNPrefs.RXGroupVoice(iterator) And 65280) \ 256)
             outBuf(Com_Ram_RXGroupVoice + tmpInt) = (RadioData.NXDNPrefs.RXGroupVoice(iterator) And 255)
 
-            outBuf(Com_Ram_DestID + 1 + tmpInt) = (RadioData.NXDNPrefs.DestID(iterator) And 65280) \ 255
+            outBuf(Com_Ram_DestID + 1 + tmpInt) = (RadioData.NXDNPrefs.DestID(iterator) And 65280) \ 256
             outBuf(Com_Ram_DestID + tmpInt) = (RadioData.NXDNPrefs.DestID(iterator) And 255)
             outBuf(Com_Ram_CallType + tmpInt) = RadioData.NXDNPrefs.TXCallType(iterator)
             outBuf(Com_Ram_SQ_Type + tmpInt) = RadioData.NXDNPrefs.SQType(iterator)
@@ -195,93 +195,92 @@ Module Comm
         Next
 
         ' Each analog slot's flag byte is rebuilt from zero, so any bit other than 2, 4, 16, 32
-        ' and 64 is cleared on save. A preference counts as set only when it equals -1, the
-        ' numeric value of True.
+        ' and 64 is cleared on save. A preference counts as set when it is not zero.
         outBuf(Com_st2wayAnalog0_stFlags) = 0
-        If RadioData.ANALOGPrefs.btTxCTT(0) = -1 Then
+        If RadioData.ANALOGPrefs.btTxCTT(0) <> 0 Then
             outBuf(Com_st2wayAnalog0_stFlags) = outBuf(Com_st2wayAnalog0_stFlags) Or 2
         End If
-        If RadioData.ANALOGPrefs.btTxBCL(0) = -1 Then
+        If RadioData.ANALOGPrefs.btTxBCL(0) <> 0 Then
             outBuf(Com_st2wayAnalog0_stFlags) = outBuf(Com_st2wayAnalog0_stFlags) Or 4
         End If
-        If RadioData.ANALOGPrefs.bt300HzHPF(0) = -1 Then
+        If RadioData.ANALOGPrefs.bt300HzHPF(0) <> 0 Then
             outBuf(Com_st2wayAnalog0_stFlags) = outBuf(Com_st2wayAnalog0_stFlags) Or 16
         End If
-        If RadioData.ANALOGPrefs.btTx300HzHPF(0) = -1 Then
+        If RadioData.ANALOGPrefs.btTx300HzHPF(0) <> 0 Then
             outBuf(Com_st2wayAnalog0_stFlags) = outBuf(Com_st2wayAnalog0_stFlags) Or 32
         End If
-        If RadioData.ANALOGPrefs.btNXDNorANALOG(0) = -1 Then
+        If RadioData.ANALOGPrefs.btNXDNorANALOG(0) <> 0 Then
             outBuf(Com_st2wayAnalog0_stFlags) = outBuf(Com_st2wayAnalog0_stFlags) Or 64
         End If
 
 
 
         outBuf(Com_st2wayAnalog1_stFlags) = 0
-        If RadioData.ANALOGPrefs.btTxCTT(1) = -1 Then
+        If RadioData.ANALOGPrefs.btTxCTT(1) <> 0 Then
             outBuf(Com_st2wayAnalog1_stFlags) = outBuf(Com_st2wayAnalog1_stFlags) Or 2
         End If
-        If RadioData.ANALOGPrefs.btTxBCL(1) = -1 Then
+        If RadioData.ANALOGPrefs.btTxBCL(1) <> 0 Then
             outBuf(Com_st2wayAnalog1_stFlags) = outBuf(Com_st2wayAnalog1_stFlags) Or 4
         End If
-        If RadioData.ANALOGPrefs.bt300HzHPF(1) = -1 Then
+        If RadioData.ANALOGPrefs.bt300HzHPF(1) <> 0 Then
             outBuf(Com_st2wayAnalog1_stFlags) = outBuf(Com_st2wayAnalog1_stFlags) Or 16
         End If
-        If RadioData.ANALOGPrefs.btTx300HzHPF(1) = -1 Then
+        If RadioData.ANALOGPrefs.btTx300HzHPF(1) <> 0 Then
             outBuf(Com_st2wayAnalog1_stFlags) = outBuf(Com_st2wayAnalog1_stFlags) Or 32
         End If
-        If RadioData.ANALOGPrefs.btNXDNorANALOG(1) = -1 Then
+        If RadioData.ANALOGPrefs.btNXDNorANALOG(1) <> 0 Then
             outBuf(Com_st2wayAnalog1_stFlags) = outBuf(Com_st2wayAnalog1_stFlags) Or 64
         End If
 
         outBuf(Com_st2wayAnalog2_stFlags) = 0
-        If RadioData.ANALOGPrefs.btTxCTT(2) = -1 Then
+        If RadioData.ANALOGPrefs.btTxCTT(2) <> 0 Then
             outBuf(Com_st2wayAnalog2_stFlags) = outBuf(Com_st2wayAnalog2_stFlags) Or 2
         End If
-        If RadioData.ANALOGPrefs.btTxBCL(2) = -1 Then
+        If RadioData.ANALOGPrefs.btTxBCL(2) <> 0 Then
             outBuf(Com_st2wayAnalog2_stFlags) = outBuf(Com_st2wayAnalog2_stFlags) Or 4
         End If
-        If RadioData.ANALOGPrefs.bt300HzHPF(2) = -1 Then
+        If RadioData.ANALOGPrefs.bt300HzHPF(2) <> 0 Then
             outBuf(Com_st2wayAnalog2_stFlags) = outBuf(Com_st2wayAnalog2_stFlags) Or 16
         End If
-        If RadioData.ANALOGPrefs.btTx300HzHPF(2) = -1 Then
+        If RadioData.ANALOGPrefs.btTx300HzHPF(2) <> 0 Then
             outBuf(Com_st2wayAnalog2_stFlags) = outBuf(Com_st2wayAnalog2_stFlags) Or 32
         End If
-        If RadioData.ANALOGPrefs.btNXDNorANALOG(2) = -1 Then
+        If RadioData.ANALOGPrefs.btNXDNorANALOG(2) <> 0 Then
             outBuf(Com_st2wayAnalog2_stFlags) = outBuf(Com_st2wayAnalog2_stFlags) Or 64
         End If
 
         outBuf(Com_st2wayAnalog3_stFlags) = 0
-        If RadioData.ANALOGPrefs.btTxCTT(3) = -1 Then
+        If RadioData.ANALOGPrefs.btTxCTT(3) <> 0 Then
             outBuf(Com_st2wayAnalog3_stFlags) = outBuf(Com_st2wayAnalog3_stFlags) Or 2
         End If
-        If RadioData.ANALOGPrefs.btTxBCL(3) = -1 Then
+        If RadioData.ANALOGPrefs.btTxBCL(3) <> 0 Then
             outBuf(Com_st2wayAnalog3_stFlags) = outBuf(Com_st2wayAnalog3_stFlags) Or 4
         End If
-        If RadioData.ANALOGPrefs.bt300HzHPF(3) = -1 Then
+        If RadioData.ANALOGPrefs.bt300HzHPF(3) <> 0 Then
             outBuf(Com_st2wayAnalog3_stFlags) = outBuf(Com_st2wayAnalog3_stFlags) Or 16
         End If
-        If RadioData.ANALOGPrefs.btTx300HzHPF(3) = -1 Then
+        If RadioData.ANALOGPrefs.btTx300HzHPF(3) <> 0 Then
             outBuf(Com_st2wayAnalog3_stFlags) = outBuf(Com_st2wayAnalog3_stFlags) Or 32
         End If
-        If RadioData.ANALOGPrefs.btNXDNorANALOG(3) = -1 Then
+        If RadioData.ANALOGPrefs.btNXDNorANALOG(3) <> 0 Then
             outBuf(Com_st2wayAnalog3_stFlags) = outBuf(Com_st2wayAnalog3_stFlags) Or 64
         End If
 
         ' Slot 4 is written here, but the read side decodes only slots 0 to 3.
         outBuf(Com_st2wayAnalog4_stFlags) = 0
-        If RadioData.ANALOGPrefs.btTxCTT(4) = -1 Then
+        If RadioData.ANALOGPrefs.btTxCTT(4) <> 0 Then
             outBuf(Com_st2wayAnalog4_stFlags) = outBuf(Com_st2wayAnalog4_stFlags) Or 2
         End If
-        If RadioData.ANALOGPrefs.btTxBCL(4) = -1 Then
+        If RadioData.ANALOGPrefs.btTxBCL(4) <> 0 Then
             outBuf(Com_st2wayAnalog4_stFlags) = outBuf(Com_st2wayAnalog4_stFlags) Or 4
         End If
-        If RadioData.ANALOGPrefs.bt300HzHPF(4) = -1 Then
+        If RadioData.ANALOGPrefs.bt300HzHPF(4) <> 0 Then
             outBuf(Com_st2wayAnalog4_stFlags) = outBuf(Com_st2wayAnalog4_stFlags) Or 16
         End If
-        If RadioData.ANALOGPrefs.btTx300HzHPF(4) = -1 Then
+        If RadioData.ANALOGPrefs.btTx300HzHPF(4) <> 0 Then
             outBuf(Com_st2wayAnalog4_stFlags) = outBuf(Com_st2wayAnalog4_stFlags) Or 32
         End If
-        If RadioData.ANALOGPrefs.btNXDNorANALOG(4) = -1 Then
+        If RadioData.ANALOGPrefs.btNXDNorANALOG(4) <> 0 Then
             outBuf(Com_st2wayAnalog4_stFlags) = outBuf(Com_st2wayAnalog4_stFlags) Or 64
         End If
 

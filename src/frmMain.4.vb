@@ -270,9 +270,9 @@ Partial Public Class frmMain
 
 
         If ReadEEFile Then
-            ' Copies the first 1676 bytes (0 to 1675) of the file buffer into the receive buffer.
+            ' Copies the whole image (bytes 0 to 9216) of the file buffer into the receive buffer.
             ' That buffer is then decoded exactly as if it had been read from the radio.
-            For i As Integer = 0 To 1675
+            For i As Integer = 0 To 9216
                 inBuf(i) = outBuf(i)
             Next i
 
@@ -290,7 +290,7 @@ Partial Public Class frmMain
 
         ' If conversion fails, OK still saves whatever is in outBuf, and Cancel stops without
         ' saving.
-        If Not RadioDataToOutbuf(RadioData, Globals.RadioType, Globals.ModelName, Globals.fwrev, Globals.MemMapId) Then
+        If Not CBool(RadioDataToOutbuf(RadioData, Globals.RadioType, Globals.ModelName, Globals.fwrev, Globals.MemMapId)) Then
             Beep()
             Dim output As String
             output = CType(MsgBox(SaveDataErrorCheck, _

@@ -57,10 +57,24 @@ Module Harness
             If f.Modal AndAlso f.Visible Then
                 Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(f.Text & ": " & CStr(text?.GetValue(f)))
-                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+                Dim accept = Controls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
+                If accept IsNot Nothing AndAlso Answers.Count = 0 Then
+                    accept.PerformClick()
+                Else
+                    f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+                End If
             End If
         Next
     End Sub
+
+    Private Iterator Function Controls(parent As Control) As IEnumerable(Of Control)
+        For Each child As Control In parent.Controls
+            Yield child
+            For Each grandchild In Controls(child)
+                Yield grandchild
+            Next
+        Next
+    End Function
 
     ' Calls a private handler of the form by name, as the control's event would.
     Public Sub Click(handler As String)

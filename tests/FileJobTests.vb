@@ -1,0 +1,65 @@
+Imports OBVOMEX
+
+Public Class FileJobTests
+    ' Save EE to File with the file name the dialog is given.
+    Private Function Save(name As String) As String()
+        Dim file As String = IO.Path.Combine(Folder, name)
+        Globals.SaveFileDialog1.FileName = file
+        Click("SaveFileToolStripMenuItem_Click")
+        Return IO.File.ReadAllLines(file)
+    End Function
+
+    Private Function Hex(image As String, address As Integer, count As Integer) As String
+        Return image.Substring(address * 2, count * 2)
+    End Function
+
+    Private Sub Type(box As Control, text As String, handler As String)
+        UI(Sub()
+               box.Text = text
+               Form.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {box, New KeyPressEventArgs(ChrW(13))})
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheImageWithTheEditsMade()
+        ReadRadio()
+        Type(Form.rtbCustID, "EDITED CUSTOMER", "rtbCustID_KeyPress")
+        Dim saved() As String = Save("edited.cfg")
+        Assert.Equal("rrcp2", saved(0))
+        Assert.Equal(9217 * 2, saved(2).Length)
+        Assert.Equal("4544495445442043555354", Hex(saved(2), &H1D20, 11))
+        Assert.Equal("FFFF", Hex(saved(2), &H1F3E + 8, 2))
+        Assert.Equal("44", Hex(saved(2), &H1F72, 1))
+        Assert.Equal("54", Hex(saved(2), &H1F7A, 1))
+    End Sub
+
+    <Fact>
+    Public Sub RestoreWritesTheFileToTheRadioAndOpenForDisplayShowsIt()
+        ReadRadio()
+        Dim saved() As String = Save("roundtrip.cfg")
+        Text.Encoding.ASCII.GetBytes("453000000").CopyTo(Radio.Image, &H1D48)
+        Text.Encoding.ASCII.GetBytes("CHANGED").CopyTo(Radio.Image, &H1D20)
+        Click("cmdReadRadio_Click")
+        Assert.Equal("453.000000", UI(Function() Form.rtbTXFreq_1.Text))
+        Globals.OpenFileDialog1.FileName = IO.Path.Combine(Folder, "roundtrip.cfg")
+        Click("OpenFileToolStripMenuItem_Click")
+        Assert.Equal("451.125000", UI(Function() Form.rtbTXFreq_1.Text))
+        Assert.Equal("451125000", Text.Encoding.ASCII.GetString(Radio.Image, &H1D48, 9))
+        Assert.Equal(Hex(saved(2), &H1D20, 35), BitConverter.ToString(Radio.Image, &H1D20, 35).Replace("-", ""))
+        Text.Encoding.ASCII.GetBytes("453000000").CopyTo(Radio.Image, &H1D48)
+        Click("cmdReadRadio_Click")
+        Click("tsmOpen4Disp_Click")
+        Assert.Equal("451.125000", UI(Function() Form.rtbTXFreq_1.Text))
+        Assert.Equal("453000000", Text.Encoding.ASCII.GetString(Radio.Image, &H1D48, 9))
+    End Sub
+
+    <Fact>
+    Public Sub RestoreRefusesAFileOfAnotherKind()
+        ReadRadio()
+        Dim file As String = IO.Path.Combine(Folder, "other.cfg")
+        IO.File.WriteAllLines(file, {"other", "3GBN6D", "00"})
+        Globals.OpenFileDialog1.FileName = file
+        Click("OpenFileToolStripMenuItem_Click")
+        Assert.Contains(Messages, Function(m) m.Contains("This file cannot be restored using this option."))
+    End Sub
+End Class
