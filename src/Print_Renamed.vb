@@ -156,7 +156,7 @@ Module Print_Renamed
         PBox.Text = ""
         With PBox
             'print headers
-            HeaderString = "RALREDOR MODEL: " & ModelDescription & Space(CHtextwidth - Len("RALREDOR MODEL: " & ModelDescription & Today() & "   " & TimeOfDay())) & Today() & "   " & TimeOfDay()
+            HeaderString = "RALREDOR MODEL: " & Model & Space(Math.Max(1, CHtextwidth - Len("RALREDOR MODEL: " & Model & Today() & "   " & TimeOfDay()))) & Today() & "   " & TimeOfDay()
             ' The padding is CHtextwidth minus the length of everything else on the line, so the
             ' date and time end at column CHtextwidth. Space throws on a negative count, which
             ' happens when the model text plus date and time is longer than CHtextwidth.
@@ -490,6 +490,7 @@ Module Print_Renamed
 
                 Case 65
                     bwstr = frmMain.rbANALOGCH1.Text
+                    txpwrstr = ""
                     ' Analog channels get a single TX BCL row and no RAN, call type or group rows.
                     sqstr = "TX BCL"
                     strPrtWidth = 12
@@ -673,6 +674,7 @@ Module Print_Renamed
 
                 Case 65
                     bwstr = frmMain.rbANALOGCH2.Text
+                    txpwrstr = ""
                     sqstr = "TX BCL"
                     strPrtWidth = 12
                     Call PadwithSpaces(sqstr, strPrtWidth)
@@ -848,6 +850,7 @@ Module Print_Renamed
 
                 Case 65
                     bwstr = frmMain.rbANALOGCH3.Text
+                    txpwrstr = ""
                     sqstr = "TX BCL"
                     strPrtWidth = 12
                     Call PadwithSpaces(sqstr, strPrtWidth)
@@ -1023,6 +1026,7 @@ Module Print_Renamed
 
                 Case 65
                     bwstr = frmMain.rbANALOGCH4.Text
+                    txpwrstr = ""
                     sqstr = "TX BCL"
                     strPrtWidth = 12
                     Call PadwithSpaces(sqstr, strPrtWidth)
@@ -1239,7 +1243,7 @@ Module Print_Renamed
             HeaderString = "   Serial Number:" & RadioData.ProductID.RadioSerialNum
             ' Pages 2 and 3 add the serial number after the model. The same padding rule applies,
             ' so the extra text leaves less room before the date and time.
-            HeaderString = "RALREDOR MODEL: " & ModelDescription & HeaderString & Space(CHtextwidth - Len("RALREDOR MODEL: " & ModelDescription & HeaderString & Today() & "   " & TimeOfDay())) & Today() & "   " & TimeOfDay()
+            HeaderString = "RALREDOR MODEL: " & Model & HeaderString & Space(Math.Max(1, CHtextwidth - Len("RALREDOR MODEL: " & Model & HeaderString & Today() & "   " & TimeOfDay()))) & Today() & "   " & TimeOfDay()
             PBox.AppendText(HeaderString)
             PBox.AppendText(vbCrLf)
             TextLine = TextLine + 1
@@ -1296,9 +1300,9 @@ Module Print_Renamed
             PBox.AppendText(outputstring)
             TextLine = TextLine + 1
 
-            ' Go by the branches here: a False flag prints Disabled, and True prints the gain
-            ' typed on the form. The NXDN row below follows the same rule.
-            If Analog_Mic_PreAmp_Disable = False Then
+            ' A set Disable flag prints Disabled, and a clear one prints the gain typed on the
+            ' form. The NXDN row below follows the same rule.
+            If Analog_Mic_PreAmp_Disable = True Then
                 outputstring = "Analog Mic Pre-Amp Gain:"
                 strPrtWidth = 40
                 Call PadwithSpaces(outputstring, strPrtWidth)
@@ -1316,7 +1320,7 @@ Module Print_Renamed
             ' to 5 select the NXDN vocoder gain. For &H1A, &H1A And &H7 = 2 (the 6 dB button) and
             ' &H1A And &H38 = &H18 (the 9 dB button). Bits 6 and 7 are ignored. Each field has a
             ' branch for every one of its 8 values, so tmpStr is always replaced.
-            btRet = currAlignmentData.AuxInGNArray(0, 0)
+            btRet = currAlignmentData.AuxInGNArray(0, 3)
             If (btRet And &H7S) = 0 Then
                 tmpStr = frmMain.rbAnalog_gain0dB.Text
             End If
@@ -1348,7 +1352,7 @@ Module Print_Renamed
             PBox.AppendText(outputstring)
             TextLine = TextLine + 1
 
-            If NXDN_Mic_PreAmp_Disable = False Then
+            If NXDN_Mic_PreAmp_Disable = True Then
                 outputstring = "NXDN Mic Pre-Amp Gain:"
                 strPrtWidth = 40
                 Call PadwithSpaces(outputstring, strPrtWidth)
@@ -1940,7 +1944,7 @@ Module Print_Renamed
             TextLine = 0
             'add headers
             HeaderString = "   Serial Number:" & RadioData.ProductID.RadioSerialNum
-            HeaderString = "RALREDOR MODEL: " & ModelDescription & HeaderString & Space(CHtextwidth - Len("RALREDOR MODEL: " & ModelDescription & HeaderString & Today() & "   " & TimeOfDay())) & Today() & "   " & TimeOfDay()
+            HeaderString = "RALREDOR MODEL: " & Model & HeaderString & Space(Math.Max(1, CHtextwidth - Len("RALREDOR MODEL: " & Model & HeaderString & Today() & "   " & TimeOfDay()))) & Today() & "   " & TimeOfDay()
             PBox.AppendText(HeaderString)
             PBox.AppendText(vbCrLf)
             TextLine = TextLine + 1
