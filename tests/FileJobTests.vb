@@ -13,13 +13,6 @@ Public Class FileJobTests
         Return image.Substring(address * 2, count * 2)
     End Function
 
-    Private Sub Type(box As Control, text As String, handler As String)
-        UI(Sub()
-               box.Text = text
-               Form.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {box, New KeyPressEventArgs(ChrW(13))})
-           End Sub)
-    End Sub
-
     <Fact>
     Public Sub SaveWritesTheImageWithTheEditsMade()
         ReadRadio()

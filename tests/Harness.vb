@@ -81,6 +81,20 @@ Module Harness
         UI(Sub() Invoke(Form, handler))
     End Sub
 
+    ' Types text into a box and presses Enter: the box's Enter handler, then its KeyPress with CR.
+    Public Sub Type(box As Control, text As String, keyPress As String, Optional enter As String = Nothing)
+        UI(Sub()
+               If enter IsNot Nothing Then Invoke(Form, enter, box)
+               box.Text = text
+               Form.GetType().GetMethod(keyPress, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(Form, {box, New KeyPressEventArgs(ChrW(13))})
+           End Sub)
+    End Sub
+
+    ' Clicks a control: its handler runs with the control as sender.
+    Public Sub Click(control As Control, handler As String)
+        UI(Sub() Invoke(Form, handler, control))
+    End Sub
+
     ' Programmer Configuration: the dialog's Test, then OK.
     Public Sub Configure()
         Start()
@@ -92,8 +106,8 @@ Module Harness
            End Sub)
     End Sub
 
-    Private Sub Invoke(target As Object, handler As String)
-        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, {target, EventArgs.Empty})
+    Private Sub Invoke(target As Object, handler As String, Optional sender As Object = Nothing)
+        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, {If(sender, target), EventArgs.Empty})
     End Sub
 
     ' Reads the radio from the splash's Read Radio, once; the port is open after it, as the
