@@ -122,8 +122,8 @@ Module Comm
 
             outBuf(TxBaseAddress + Com_EE_AuxInGainOffset) = currAlignmentData.AuxInGNArray(ChIndex, 3)
             outBuf(TxBaseAddress + Com_EE_AuxInGainOffset + 1) = currAlignmentData.AuxInGNArray(ChIndex, 2)
-            outBuf(TxBaseAddress + Com_EE_AuxInGainOffset + 3) = currAlignmentData.AuxInGNArray(ChIndex, 1)
-            outBuf(TxBaseAddress + Com_EE_AuxInGainOffset + 2) = currAlignmentData.AuxInGNArray(ChIndex, 0)
+            outBuf(TxBaseAddress + Com_EE_AuxInGainOffset + 3) = currAlignmentData.AuxInGNArray(ChIndex, 0)
+            outBuf(TxBaseAddress + Com_EE_AuxInGainOffset + 2) = currAlignmentData.AuxInGNArray(ChIndex, 1)
 
             outBuf(TxBaseAddress + Com_EE_AuxOutGainOffset) = currAlignmentData.AuxOutGNArray(ChIndex, 3)
             outBuf(TxBaseAddress + Com_EE_AuxOutGainOffset + 1) = currAlignmentData.AuxOutGNArray(ChIndex, 2)

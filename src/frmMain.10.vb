@@ -395,8 +395,8 @@ Partial Public Class frmMain
         ValueUS = 65536 + (rtbHiSq.Text * 10)
         ' Both rows of CarDetOnSet receive the same threshold.
         For i = 0 To 1
-            currAlignmentData.CarDetOnSet(i, 0) = Int(ValueUS / 256) And 255
-            currAlignmentData.CarDetOnSet(i, 1) = Int(ValueUS And 255)
+            currAlignmentData.CarDetOnSet(i, 1) = Int(ValueUS / 256) And 255
+            currAlignmentData.CarDetOnSet(i, 0) = Int(ValueUS And 255)
         Next i
     End Sub
 

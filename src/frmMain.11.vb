@@ -23,8 +23,8 @@ Partial Public Class frmMain
         For i = 0 To 1
             ' Masking with &HFF removes the added 65536 for positive levels: 12.5 -> 65661 -> high
             ' byte 0, low byte &H7D. Both rows get the same bytes.
-            currAlignmentData.CarDetOffSet(i, 0) = Int(tmpValue / 256) And &HFFS
-            currAlignmentData.CarDetOffSet(i, 1) = Int(tmpValue And &HFF)
+            currAlignmentData.CarDetOffSet(i, 1) = Int(tmpValue / 256) And &HFFS
+            currAlignmentData.CarDetOffSet(i, 0) = Int(tmpValue And &HFF)
         Next
 
     End Sub

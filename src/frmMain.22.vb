@@ -173,7 +173,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub hsRX_Offset_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles rtbRX_Offset.Leave
+    Private Sub hsRX_Offset_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles hsRX_Offset.Enter
 
         OldValue = rtbRX_Offset.Text
 
@@ -193,7 +193,7 @@ Partial Public Class frmMain
 
 
     Private Sub rbNXDNgain_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _
-       rbNXDNgain0dB.CheckedChanged, rbNXDNgain3dB.CheckedChanged, rbNXDNgain6dB.CheckedChanged, rbNXDNgain12dB.CheckedChanged, _
+       rbNXDNgain0dB.CheckedChanged, rbNXDNgain3dB.CheckedChanged, rbNXDNgain6dB.CheckedChanged, rbNXDNgain9dB.CheckedChanged, rbNXDNgain12dB.CheckedChanged, _
        rbNXDNgain16dB.CheckedChanged, rbNXDNgain19dB.CheckedChanged, rbNXDNgain22dB.CheckedChanged
 
         ' This guard stops programmatic checks made while the form is being filled from sending
@@ -379,14 +379,14 @@ Partial Public Class frmMain
         SendCmd("*15" & f & vbCr, 1, 1)
 
         ' The same values are stored in all four rows of AuxInGNArray: column 3 holds the packed
-        ' step byte, column 1 the NXDN level and column 0 the analog level.
+        ' step byte, column 0 the NXDN level and column 1 the analog level.
         For i = 0 To 3
 
             currAlignmentData.AuxInGNArray(i, 3) = CByte(new_txgn) 'undo
 
             'Resend either changed AnalogGain or NXDNGain so both keep current value
-            currAlignmentData.AuxInGNArray(i, 1) = CByte(Val(rtbNXDNGain.Text)) 'undo
-            currAlignmentData.AuxInGNArray(i, 0) = CByte(Val(rtbAnalogGain.Text)) 'undo
+            currAlignmentData.AuxInGNArray(i, 0) = CByte(Val(rtbNXDNGain.Text)) 'undo
+            currAlignmentData.AuxInGNArray(i, 1) = CByte(Val(rtbAnalogGain.Text)) 'undo
 
         Next i
 
