@@ -126,7 +126,7 @@ Partial Public Class frmMain
                         ' The grid cell and RadioData are updated before the command is written. A
                         ' failed write therefore leaves them already changed.
                         dgvKeyData.Rows.Item(KeyIndex).Cells(2).Value = rtbKeyTag.Text
-                        RadioData.NXDNPrefs.chTXkeyDLP(KeyIndex) = dgvKeyData.Rows.Item(KeyIndex).Cells(2).Value
+                        RadioData.NXDNPrefs.chTXkeyDLP((KeyIndex + 1) Mod 64) = dgvKeyData.Rows.Item(KeyIndex).Cells(2).Value
 
                         ' The tag is left-padded with zeros to exactly 10 characters, and only its
                         ' last 10 are kept if longer. The 1-based key number is padded to two

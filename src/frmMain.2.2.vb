@@ -107,9 +107,9 @@ Partial Public Class frmMain
         dlgResult = DiaEnterKeyData.ShowDialog()
         DiaEnterKeyData.Dispose()
 
-        ' Cancel only skips the flag update; a stored 64-character key is still sent below.
+        ' Cancel skips the flag update, and no key is sent below.
         If dlgResult <> Windows.Forms.DialogResult.Cancel Then
-            RadioData.NXDNPrefs.stRXCypher(KeyIndex + 1) = True
+            RadioData.NXDNPrefs.stRXCypher((KeyIndex + 1) Mod 64) = True
             For i = 0 To 7
                 For j = 7 To 0 Step -1
                     If RadioData.NXDNPrefs.stRXCypher((j + (i * 8))) = True Then bytIndex = bytIndex + 1
@@ -127,7 +127,7 @@ Partial Public Class frmMain
 
         ' Only a 64-character key (32 bytes in hex) is sent. Any other length sends nothing, and
         ' the Duplicate check reads whatever Echo already holds.
-        If (Len(Keystr) = 64) Then
+        If dlgResult <> Windows.Forms.DialogResult.Cancel AndAlso Len(Keystr) = 64 Then
             TestCRC32() 'creates CRC32str and Key_image()
 
             ' Key numbers on the wire are 1-based and two digits, so KeyIndex 0 is k01.
@@ -281,6 +281,7 @@ Partial Public Class frmMain
                         "CH4Txk" & Microsoft.VisualBasic.Right("00" & LTrim(Str(i)), 2) & vbCr
         End Select
 
+        RadioData.NXDNPrefs.stchCypherPtr(CInt(Mid(eventSender.name, 15)) - 1) = i
         ' Every direct port write in this form follows the same RTS raise and drop with
         ' half-second waits.
         SerialPort1.RtsEnable = True
@@ -386,10 +387,10 @@ Partial Public Class frmMain
         End If
         ' Index 0 activates the key for receive; any other index deactivates it.
         If cmbKeyReceive.SelectedIndex = CByte(0) Then
-            RadioData.NXDNPrefs.stRXCypher(KeyIndex) = True
+            RadioData.NXDNPrefs.stRXCypher((KeyIndex + 1) Mod 64) = True
             temp1 = "*58Activatek" & telset & vbCr
         Else
-            RadioData.NXDNPrefs.stRXCypher(KeyIndex) = False
+            RadioData.NXDNPrefs.stRXCypher((KeyIndex + 1) Mod 64) = False
             temp1 = "*58DeActivatek" & telset & vbCr
         End If
 
@@ -435,8 +436,8 @@ Partial Public Class frmMain
 
         PingRadioModem()
 
-        RadioData.NXDNPrefs.stRXCypher(KeyIndex + 1) = False
-        RadioData.NXDNPrefs.chTXkeyDLP(KeyIndex + 1) = "0"
+        RadioData.NXDNPrefs.stRXCypher((KeyIndex + 1) Mod 64) = False
+        RadioData.NXDNPrefs.chTXkeyDLP((KeyIndex + 1) Mod 64) = "0"
 
         loadKeyData(KeyIndex)
         Me.Cursor = Cursors.Default

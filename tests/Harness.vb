@@ -12,6 +12,8 @@ Module Harness
     Public DefaultImage As String = IO.Path.Combine(AppContext.BaseDirectory, "../../../../stubs/default.cfg")
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
+    ' Fills in the next dialog (not a message box) instead of answering it.
+    Public OnDialog As Action(Of Windows.Forms.Form)
     Public SplashAtStart As Boolean
     Public PortsAtStart As List(Of String)
     Private ReadOnly ready As New ManualResetEvent(False)
@@ -57,6 +59,12 @@ Module Harness
             If f.Modal AndAlso f.Visible Then
                 Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(f.Text & ": " & CStr(text?.GetValue(f)))
+                If text Is Nothing AndAlso OnDialog IsNot Nothing Then
+                    Dim fill = OnDialog
+                    OnDialog = Nothing
+                    fill(f)
+                    Continue For
+                End If
                 Dim accept = Controls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
                 If accept IsNot Nothing AndAlso Answers.Count = 0 Then
                     accept.PerformClick()

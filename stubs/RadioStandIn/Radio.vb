@@ -246,8 +246,9 @@ Public Class Radio
                 Send(LoadKey(arg))
             Case "58"
                 Dim slot As Integer = CInt(arg.Substring(arg.Length - 2))
+                If arg.StartsWith("Zeroize") Then Keys(slot) = Nothing : SetFrequency(&H1BC0 + 4 * (slot Mod 64), 0)
+                slot = slot Mod 64
                 Dim bit As Byte = CByte(1 << (slot Mod 8))
-                If arg.StartsWith("Zeroize") Then Keys(slot) = Nothing
                 If arg.StartsWith("Activate") Then Image(&H1BA8 + slot \ 8) = Image(&H1BA8 + slot \ 8) Or bit
                 If arg.StartsWith("Zeroize") OrElse arg.StartsWith("DeActivate") Then Image(&H1BA8 + slot \ 8) = Image(&H1BA8 + slot \ 8) And Not bit
                 Send(Ack(cmd))
@@ -326,7 +327,7 @@ Public Class Radio
         Return Ack(reply.ToString(), 40)
     End Function
 
-    ' *57kNN=<64 hex key><8 hex CRC-32>: the key is kept when its CRC holds and no other slot
+    ' *57kNN=<64 hex key><8 hex CRC-32, low byte first>: the key is kept when its CRC holds and no other slot
     ' has it; the slot is then active for receive.
     Private Function LoadKey(arg As String) As String
         Dim slot As Integer = CInt(arg.Substring(1, 2))
@@ -335,11 +336,12 @@ Public Class Radio
         For i As Integer = 0 To 31
             bytes(i) = Convert.ToByte(key.Substring(i * 2, 2), 16)
         Next
-        If Crc32(bytes).ToString("X8") <> arg.Substring(68, 8).ToUpper() Then Return Ack("*57k" & arg.Substring(1, 2) & " CRC Error")
+        If String.Concat(BitConverter.GetBytes(Crc32(bytes)).Select(Function(b) b.ToString("X2"))) <> arg.Substring(68, 8).ToUpper() Then Return Ack("*57k" & arg.Substring(1, 2) & " CRC Error")
         For other As Integer = 1 To 64
             If other <> slot AndAlso Keys(other) = key Then Return Ack("*57k" & arg.Substring(1, 2) & " Duplicate of k" & other.ToString("00"))
         Next
         Keys(slot) = key
+        slot = slot Mod 64
         Image(&H1BA8 + slot \ 8) = Image(&H1BA8 + slot \ 8) Or CByte(1 << (slot Mod 8))
         Return Ack("*57k" & arg.Substring(1, 2) & " Loaded")
     End Function
