@@ -463,6 +463,8 @@ prblm:
             RadioData.ReadOnlys.RADFRQL = Mid(AFreqLow, 1, 3) & "." & Mid(AFreqLow, 4)
         End If
 
+        RadioData.ReadOnlys.RADFRQM = Chr(inbuf(Com_AFREQ2)) + Chr(inbuf(Com_AFREQ2 + 1)) + Chr(inbuf(Com_AFREQ2 + 2))
+
         AFreqHigh = Chr(inbuf(Com_AFREQ3)) + Chr(inbuf(Com_AFREQ3 + 1)) + Chr(inbuf(Com_AFREQ3 + 2))
 
         If Mid(AFreqHigh, 4) = "" Then
@@ -1874,8 +1876,8 @@ success:
         End If
 
 
-        SendChar("*05" + Address + Chr(13), 100, 1)
-        Dim PGAdata As Byte = hex2num(Mid$(Echo, 5, 2))
+        SendCmd("*05" + Address + Chr(13), 7, 1)
+        Dim PGAdata As Byte = hex2num(Mid$(Echo, 13, 2))
 
         If Not SendCmd("*02" + formattedHexint(hex2num(Address), 4) + formattedHexint((&H80 Or PGAdata), 2) + Chr(13)) Then
             Exit Function

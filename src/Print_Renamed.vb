@@ -79,7 +79,10 @@ Module Print_Renamed
 
             ' A zoom of 1 shows the page at 100 percent.
             PrintPreviewDialog1.PrintPreviewControl.Zoom = 1
+            ' The preview swaps in its own print controller; the document gets its own back.
+            Dim controller As Printing.PrintController = PrintDocument1.PrintController
             Call PrintPreviewDialog1.ShowDialog()
+            PrintDocument1.PrintController = controller
 
         Catch ex As Exception
             ' The message box uses the main form's title as its caption.

@@ -445,13 +445,13 @@ NXDNErr:
 
         ' A frequency above the current highest is appended. The new row copies the previous row's
         ' pots as its starting values.
-        If PwrTblFreq(LastFreq) < sender.Text Then
+        If LastFreq < 0 OrElse PwrTblFreq(LastFreq) < sender.Text Then
             'Add to end of list
             LastFreq = LastFreq + 1
             PwrTblFreq(LastFreq) = sender.Text
             'Handle the associated pots so the table matches freq list
             For i = LastPower To 0 Step -1
-                PwrTblPot(LastFreq, i) = PwrTblPot(LastFreq - 1, i)
+                PwrTblPot(LastFreq, i) = PwrTblPot(Math.Max(LastFreq - 1, 0), i)
             Next i
             Exit Sub
 
@@ -594,7 +594,7 @@ NXDNErr:
             For pwrtblindex = PwrTblPwrLvlIndex To 12
                 'move everything down.
                 PwrTblPwrLvl(pwrtblindex) = PwrTblPwrLvl(pwrtblindex + 1)
-                For i = 0 To 3
+                For i = 0 To 4
                     PwrTblPot(i, pwrtblindex) = PwrTblPot(i, pwrtblindex + 1)
                 Next i
             Next pwrtblindex
@@ -616,7 +616,6 @@ NXDNErr:
 
 
         If PwrTblPwrLvlIndex >= LastPower Then
-            LastPower = LastPower + 1
             'Check and see if value exists in current list, otherwise insert it in order
             For pwrtblindex = 0 To 12
                 If PwrTblPwrLvl(pwrtblindex) = sender.Text * 100 Then
@@ -633,6 +632,7 @@ NXDNErr:
                         Next i
                     Next pwtbli1
                     PwrTblPwrLvl(pwtbli1) = sender.Text * 100
+                    LastPower = LastPower + 1
                     Exit Sub
                 End If
             Next pwrtblindex

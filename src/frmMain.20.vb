@@ -44,8 +44,8 @@ Partial Public Class frmMain
                     Cursor = Cursors.WaitCursor
                     EdgeAlignDisable()
 
-                    tempRAMchan = 5
-                    LastChannel = 5
+                    tempRAMchan = 4
+                    LastChannel = 4
 
                     Me.gbAALBE.Enabled = False
                     Me.gbAAUBE.Enabled = False
@@ -473,10 +473,10 @@ Partial Public Class frmMain
                     Catch ex As Exception ' do not need to handle this error.
                     End Try
                     Call SendCmd("*994" & vbCr, 12, 1)
-                    TempRamChan2 = 5
+                    TempRamChan2 = 4
                     ' LastChannel is shared with cmbSelectChan, so this also changes where the
                     ' first selector reverts to.
-                    LastChannel = 5
+                    LastChannel = 4
                 End If
             Case Else
                 If FreqCh(cmbSelectChan2.SelectedIndex, 0) = 0 And FreqCh(cmbSelectChan2.SelectedIndex, 1) = 0 Then

@@ -79,9 +79,10 @@ Partial Public Class frmMain
         If currAlignmentData.CustMODBAL(3) And Not 0 Then
             CustModBAL = CByte(CustModBAL Or 8)
         End If
-        ' Only one deviation mask is rebuilt: indexes 5 and 6 use S, 7 and 8 use N, 9 and 10 use
-        ' A. Any other channel index leaves all three at 0.
-        Select Case cmbSelectChan.SelectedIndex
+        ' Only one deviation mask is rebuilt. With SuperNarrowEnable indexes 5 and 6 use S, 7 and
+        ' 8 use N, 9 and 10 use A; without it 5 and 6 use N and 7 and 8 use A, as cmbSelectChan
+        ' maps them. Any other channel index leaves all three at 0.
+        Select Case cmbSelectChan.SelectedIndex + If(SuperNarrowEnable, 0, 2)
             Case 5, 6
                 If currAlignmentData.CustDEVS(0) And Not 0 Then
                     CustDevS = CByte(CustDevS Or 1)
@@ -458,9 +459,9 @@ Partial Public Class frmMain
                 SendCmd("*14" & vbCr, 1, 1)
             End If
         End If
-        ' Stored word = (offset + 150) * 15, split into high and low bytes. For example, -20 gives
-        ' 1950, stored as high 7 and low 158. The same word goes into all four TX_FR_REF rows.
-        freqWord = CInt((CDbl(rtbTXFreq.Text) + 150) * 15)
+        ' Stored word = the signed offset as 16 bits, split into high and low bytes, as the read
+        ' side decodes it. For example, -20 gives &HFFEC. The same word goes into all four rows.
+        freqWord = CInt(rtbTXFreq.Text) And &HFFFF
         For ct = 0 To 3
             currAlignmentData.TX_FR_REF(ct, 1) = CByte(Int(freqWord / 256) And 255)
             currAlignmentData.TX_FR_REF(ct, 0) = CByte(Int(freqWord And 255))
@@ -507,8 +508,8 @@ Partial Public Class frmMain
         End If
 
         ' This runs even after a refusal, so RX_FR_REF then gets the reverted value. Only rows 0
-        ' and 1 are written, using the same (offset + 150) * 15 split as TX.
-        freqWord = CInt((CDbl(rtbRXFreq.Text) + 150) * 15)
+        ' and 1 are written, using the same signed 16-bit split as TX.
+        freqWord = CInt(rtbRXFreq.Text) And &HFFFF
         For ct = 0 To 1
             currAlignmentData.RX_FR_REF(ct, 1) = CByte(Int(freqWord / 256) And 255)
             currAlignmentData.RX_FR_REF(ct, 0) = CByte(Int(freqWord And 255))

@@ -400,6 +400,9 @@ Partial Public Class frmMain
         cmbPwrTblFreq.Items.Clear()
         cmbPwrTblPwrLvl.Items.Clear()
 
+        ' An empty table leaves LastFreq at -1, so LastFreq + 1 is the trailing entry.
+        LastFreq = -1
+        LastPower = 0
         For i = 0 To 4
             If PwrTblFreq(i) = 0 Then Exit For
             LastFreq = i

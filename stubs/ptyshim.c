@@ -2,8 +2,9 @@
  * under Mono. On a pseudo-terminal it answers the ioctls that only a real serial port knows
  * (modem lines: CTS, DSR and CD held, DTR and RTS kept as set; serial info for custom speeds)
  * and a read that waits forever on an empty line gets an empty read at once, as a Windows serial
- * port gives it (the program reads BytesToRead bytes, also when that is 0); every other call is
- * passed through to libc. */
+ * port gives it (the program reads BytesToRead bytes, also when that is 0), and discarding the
+ * output queue is a no-op, since what was written to a pty has already gone out; every other call
+ * is passed through to libc. */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <poll.h>
@@ -13,6 +14,7 @@
 #include <sys/stat.h>
 #include <sys/sysmacros.h>
 #include <linux/serial.h>
+#include <termios.h>
 
 static int lines = TIOCM_DTR | TIOCM_RTS;
 
@@ -61,4 +63,15 @@ int poll(struct pollfd *fds, nfds_t nfds, int timeout)
         n = 1;
     }
     return n;
+}
+
+int tcflush(int fd, int queue)
+{
+    static int (*real_tcflush)(int, int);
+
+    if (!real_tcflush)
+        real_tcflush = (int (*)(int, int))dlsym(RTLD_NEXT, "tcflush");
+    if (queue == TCOFLUSH && is_pty(fd))
+        return 0;
+    return real_tcflush(fd, queue);
 }

@@ -44,6 +44,7 @@ Public Class FileJobTests
         Click("tsmOpen4Disp_Click")
         Assert.Equal("451.125000", UI(Function() Form.rtbTXFreq_1.Text))
         Assert.Equal("453000000", Text.Encoding.ASCII.GetString(Radio.Image, &H1D48, 9))
+        Click("cmdReadRadio_Click")
     End Sub
 
     <Fact>

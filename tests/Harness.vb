@@ -122,6 +122,7 @@ Module Harness
     ' splash leaves it.
     Public Sub ReadRadio()
         Start()
+        Answers.Clear()
         If Not UI(Function() Form.panSplash.Visible) Then
             UI(Sub() If Not Form.SerialPort1.IsOpen Then OBVOMEX.SetSerialPort(OBVOMEX.Globals.ComSpeed))
             Return

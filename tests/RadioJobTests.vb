@@ -36,6 +36,8 @@ Public Class RadioJobTests
             UI(Sub() SetSerialPort(38400))
         End Try
         Assert.Contains(Messages, Function(m) m.Contains("Radio is not detected or radio is busy!"))
+        Click("cmdReadRadio_Click")
+        Assert.False(Globals.LoadingFormData)
     End Sub
 
     <Fact>

@@ -13,6 +13,6 @@ Public Class StartTests
         ReadRadio()
         Assert.Contains("N360G00042", UI(Function() Form.lblSN.Text))
         Assert.Contains("360", UI(Function() Form.lblModel.Text))
-        Assert.Equal("451.125000", UI(Function() Form.rtbTXFreq_1.Text))
+        Assert.Equal("463.750000", UI(Function() Form.rtbTXFreq_4.Text))
     End Sub
 End Class

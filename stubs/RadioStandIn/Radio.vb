@@ -291,8 +291,10 @@ Public Class Radio
             Case "96"
                 Send(cmd & Protocol & "  " & If(Transmitting, "T", "R") & Hex(Channel + 1) & vbCrLf)
             Case "99"
-                Channel = CInt(arg)
-                If Channel < 4 Then Protocol = If(ChrW(Image(Record(Channel) + &H4E)) = "A"c, "A", "N")
+                ' A number past the four channels hands the choice back to the hardware lines,
+                ' which here select channel 1.
+                Channel = If(CInt(arg) < 4, CInt(arg), 0)
+                Protocol = If(ChrW(Image(Record(Channel) + &H4E)) = "A"c, "A", "N")
                 Send(Ack(cmd, 12))
             Case Else
                 Send(Ack(cmd))

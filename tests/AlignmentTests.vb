@@ -1,0 +1,72 @@
+Imports OBVOMEX
+
+Public Class AlignmentTests
+    ' Opens the Alignment page (its warning answered OK) on the given inner page.
+    Private Sub OpenAlignment(page As Integer)
+        ReadRadio()
+        UI(Sub() Form.tcMain.SelectedIndex = 6)
+        UI(Sub() Form.tcAlign.SelectedIndex = page)
+    End Sub
+
+    Private Sub LeaveAlignment()
+        UI(Sub() Form.tcAlign.SelectedIndex = 0)
+        UI(Sub() Form.tcMain.SelectedIndex = 0)
+    End Sub
+
+    Private Function Sent() As String
+        SyncLock Radio.Sent
+            Return Radio.Sent.ToString()
+        End SyncLock
+    End Function
+
+    <Fact>
+    Public Sub EdgeChoiceTunesAndAutoDeviationAndBalanceFillTheTables()
+        OpenAlignment(0)
+        UI(Sub() Form.cmbSelectChan.SelectedIndex = 5)
+        Assert.Contains("*09450000000t", Sent())
+        Assert.Equal("N", Radio.Protocol)
+        Type(Form.rtbADEVL, "70", "rtbADEVL_KeyPress", "rtbADEVL_Enter")
+        Assert.Equal(70, Radio.Image(&H1CFA))
+        For ch As Integer = 0 To 3
+            Assert.Equal(Radio.Image(&H1D48 + 80 * ch + &H48), types.currAlignmentData.DEVIATIONN(ch))
+        Next
+        Type(Form.rtbABALL, "125", "rtbAbalL_KeyPress", "rtbABALL_Enter")
+        Assert.Equal(125, Radio.Image(&H1CF6))
+        Assert.Equal(Radio.Image(&H1D48 + &H34), types.currAlignmentData.MODBAL(0))
+        LeaveAlignment()
+    End Sub
+
+    <Fact>
+    Public Sub FrequencyTrimIsSentAndStoredSigned()
+        OpenAlignment(0)
+        Type(Form.rtbTXFreq, "-20", "rtbTXFreq_KeyPress", "rtb_Enter")
+        Assert.Contains("*16-0020", Sent())
+        Assert.Equal({&HEC, &HFF}, {CInt(types.currAlignmentData.TX_FR_REF(0, 0)), CInt(types.currAlignmentData.TX_FR_REF(0, 1))})
+        LeaveAlignment()
+    End Sub
+
+    <Fact>
+    Public Sub PowerTableWorksFromAnEmptyTable()
+        ReadRadio()
+        Array.Clear(Radio.Image, &H1EF0, 20)
+        Click("cmdReadRadio_Click")
+        OpenAlignment(1)
+        Assert.Equal(0, UI(Function() Form.cmbPwrTblFreq.SelectedIndex))
+        UI(Sub() Form.cmbPwrTblFreq.Text = "458000000")
+        Type(Form.cmbPwrTblFreq, "458000000", "cmbPwrTblFreq_KeyPress")
+        Assert.Equal(458000000, BitConverter.ToInt32(Radio.Image, &H1EF0))
+        Assert.Equal(0, BitConverter.ToInt32(Radio.Image, &H1EF4))
+        LeaveAlignment()
+    End Sub
+
+    <Fact>
+    Public Sub CarrierDetectCalibrationTunesToTheMiddleFrequency()
+        OpenAlignment(2)
+        Assert.Contains("*09460000000t", Sent())
+        Click("btCD_CAL_LOW_Click")
+        Click("btCD_CAL_HI_Click")
+        Assert.Equal(65536 - 1100, BitConverter.ToUInt16(Radio.Image, &H1F28))
+        Assert.Equal(65536 - 800, BitConverter.ToUInt16(Radio.Image, &H1F2C))
+        LeaveAlignment()
+    End Sub
+End Class
