@@ -53,10 +53,10 @@ Module Flashing_Firmware
 
         FileName = UCase(File_name)
 
-        FileReader = My.Computer.FileSystem.OpenTextFileReader(FileName)
+        FileReader = My.Computer.FileSystem.OpenTextFileReader(File_name)
 
         line = 1
-        If Strings.Right(FileName, 4) = "SREC" Or Strings.Right(FileName, 3) = "HEX" Or Strings.Right(FileName, 3) = "S19" Then
+        If Strings.Right(FileName, 4) = "SREC" Or Strings.Right(FileName, 3) = "HEX" Or Strings.Right(FileName, 3) = "S19" Or Strings.Right(FileName, 3) = "TXT" Then
             Do While Not FileReader.EndOfStream
                 Current_Line = FileReader.ReadLine
                 line = line + 1
@@ -471,7 +471,7 @@ Module Flashing_Firmware
                     temp2 = "S31D" & Strings.Right("00000" & Hex(Address), 8)
                 End If
                 temp2 = temp2 & Strings.Right("00" & Hex(Srec_image(Address)), 2)
-                If rec_len = 23 Then
+                If rec_len = 23 Or Address = LastRecord Then
                     If Strings.Right(temp2, Len(temp3)) = temp3 Then
                         ' erased flash, no record written
                     Else

@@ -55,9 +55,9 @@ StartUpgrade:
                     'need to process the s-record loader
 
                     Call Process_Boot_srec(FileName) 'handle RF Freq and other setup variables
-                    ' This is a relative path, so it resolves against the process working
-                    ' directory and not the folder of the chosen file.
-                    FileName = "Srec_image.txt" ' the processed SREC values to be sent to mcu
+                    ' ProcessFlash writes it in the program's folder, not the folder of the chosen
+                    ' file.
+                    FileName = My.Application.Info.DirectoryPath & "\Srec_image.txt" ' the processed SREC values to be sent to mcu
                     reader = My.Computer.FileSystem.OpenTextFileReader(FileName)
                     n = 0
 
@@ -187,6 +187,7 @@ AbortUpgrade:
             Loop
             'reset radio back to normal operation
             SerialPort1.BaudRate = oldBaud
+            Globals.BootInProcess = False
             Beep()
             gbStatus.Visible = False
             MsgBox("Upgrade firmware complete. Cycle the power on the radio.", MsgBoxStyle.OkOnly, "Upgrade Successful!")
@@ -375,6 +376,7 @@ Next2:
             ' itself.
             ProgressBar1.Maximum = MaxValue
         Else
+            Globals.BootInProcess = False
             Me.Refresh()
             Exit Function
         End If

@@ -14,6 +14,8 @@ Module Harness
     Public ReadOnly Answers As New Queue(Of DialogResult)
     ' Fills in the next dialog (not a message box) instead of answering it.
     Public OnDialog As Action(Of Windows.Forms.Form)
+    ' The file that the next file dialog chooses; otherwise it takes the name it was given.
+    Public FileToOpen As String
     Public SplashAtStart As Boolean
     Public PortsAtStart As List(Of String)
     Private ReadOnly ready As New ManualResetEvent(False)
@@ -67,6 +69,8 @@ Module Harness
                 End If
                 Dim accept = Controls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "Open")
                 If accept IsNot Nothing AndAlso Answers.Count = 0 Then
+                    If FileToOpen IsNot Nothing Then Controls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileToOpen
+                    FileToOpen = Nothing
                     accept.PerformClick()
                 Else
                     f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)

@@ -18,7 +18,7 @@ Public Class RadioJobTests
         Text.Encoding.ASCII.GetBytes("NEW CUSTOMER").CopyTo(Radio.Image, &H1D20)
         Click("ReadRadioToolStripMenuItem_Click")
         Assert.StartsWith("NEW CUSTOMER", UI(Function() Form.rtbCustID.Text))
-        Assert.Equal("5.012", UI(Function() Form.lblFirmware.Text))
+        Assert.Equal(CSng(Radio.Version).ToString(), UI(Function() Form.lblFirmware.Text))
         Assert.Equal("461.500000", UI(Function() Form.rtbTXFreq_3.Text))
         Assert.True(UI(Function() Form.rbANALOGCH3.Checked))
     End Sub

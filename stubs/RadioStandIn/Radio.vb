@@ -386,11 +386,14 @@ Public Class Radio
         If Not line.StartsWith("S") Then Send(Ack(line)) : Return
         Dim sum As Integer = 0
         Dim data As New List(Of Byte)
-        For i As Integer = 2 To line.Length - 2 Step 2
+        ' Data follows the count byte and an address of 2, 3 or 4 bytes (S1, S2, S3).
+        Dim dataStart As Integer = 4 + 2 * (AscW(line(1)) - AscW("0"c) + 1)
+        For i As Integer = 2 To line.Length - 4 Step 2
             Dim value As Byte = Convert.ToByte(line.Substring(i, 2), 16)
             sum += value
-            If i > 2 Then data.Add(value)
+            If i >= dataStart Then data.Add(value)
         Next
+        sum += Convert.ToByte(line.Substring(line.Length - 2, 2), 16)
         If (sum And 255) <> 255 Then Send("e") : Return
         If line(1) = "7"c Then
             Send("G")
