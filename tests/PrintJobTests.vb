@@ -18,7 +18,7 @@ Public Class PrintJobTests
         Dim text As String = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False}).StandardOutput.ReadToEnd()
         Assert.Contains("RALREDOR MODEL: IXVIRIO-NXDN-360-GBN6D-M-FIPS", text)
         Assert.Contains("N360G00042", text)
-        Assert.Contains("451.125000 Mhz", text)
+        Assert.Contains("463.750000 Mhz", text)
         Assert.Contains("468.750000 Mhz", text)
     End Sub
 

@@ -13,6 +13,26 @@ Public Class RadioJobTests
     End Sub
 
     <Fact>
+    Public Sub ProgrammerConfigurationWithNoRadioSearchesTheSpeedsAndFails()
+        Start()
+        Dim silent As New RadioStandIn.Radio(3, Folder, DefaultImage, "unused.cfg")
+        Dim before As Integer = Messages.Count
+        Globals.AvComPorts(3) = "3"
+        Globals.CurrComPort = 3
+        Try
+            UI(Sub()
+                   Dim dialog = OBVOMEX.My.MyProject.Forms.diaProgCfg
+                   dialog.GetType().GetMethod("cmdTest_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog, {dialog, EventArgs.Empty})
+               End Sub)
+        Finally
+            Globals.AvComPorts(3) = ""
+            Globals.CurrComPort = 1
+        End Try
+        Assert.Equal(5, Messages.Skip(before).Count(Function(m) m.Contains("Please cycle the power on the radio.")))
+        Assert.Contains(Messages.Skip(before), Function(m) m.StartsWith("No Radio!: Radio is not detected!"))
+    End Sub
+
+    <Fact>
     Public Sub ReadRadioFromTheMenuShowsTheRadiosChanges()
         ReadRadio()
         Text.Encoding.ASCII.GetBytes("NEW CUSTOMER").CopyTo(Radio.Image, &H1D20)
