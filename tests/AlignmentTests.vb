@@ -37,6 +37,16 @@ Public Class AlignmentTests
     End Sub
 
     <Fact>
+    Public Sub ChannelBalanceIsSentAndMarkedCustom()
+        OpenAlignment(0)
+        Radio.Image(&H1D48 + &H35) = &H15
+        Type(Form.rtbMODBALCh1, "130", "rtbMODBALCh_KeyPress", "rtbMODBALCh_Enter")
+        Assert.Equal(130, CInt(Radio.Image(&H1D48 + &H34)))
+        Assert.Equal(&H95, CInt(Radio.Image(&H1D48 + &H35)))
+        LeaveAlignment()
+    End Sub
+
+    <Fact>
     Public Sub FrequencyTrimIsSentAndStoredSigned()
         OpenAlignment(0)
         Type(Form.rtbTXFreq, "-20", "rtbTXFreq_KeyPress", "rtb_Enter")

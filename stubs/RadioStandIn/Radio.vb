@@ -215,6 +215,9 @@ Public Class Radio
                     If arg.Length = 4 OrElse CInt(arg.Substring(4)) = ch Then SetWord(Record(ch) + &H44, level)
                 Next
                 Send(Ack(cmd))
+            Case "19"
+                Image(Record(CInt(arg.Substring(4))) + &H34) = CByte(CInt(arg.Substring(0, 4)) And 255)
+                Send(Ack(cmd))
             Case "24", "26", "27", "29"
                 Send(EdgeValues(cmd))
             Case "41", "42"
