@@ -183,7 +183,7 @@ Partial Public Class frmMain
         ' Alt+Shift+F12 starts the firmware upgrade, but only when a COM port was found.
         ' BootInProcess and the port speed are set first so they are in place when the upgrade
         ' handler runs.
-        If e.Alt And e.KeyValue = Keys.F12 And e.Shift Then
+        If e.Alt And e.KeyCode = Keys.F12 And e.Shift Then
             Me.Refresh()
             If comavail Then
                 BootInProcess = True
@@ -192,7 +192,7 @@ Partial Public Class frmMain
 
             End If
 
-        ElseIf e.Control And e.KeyValue = Keys.S And e.Shift Then
+        ElseIf e.Control And e.KeyCode = Keys.S And e.Shift Then
 
             ' Ctrl+Shift+S toggles the super-narrow controls. Both branches must stay mirror
             ' images of each other.

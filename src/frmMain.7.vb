@@ -90,10 +90,10 @@ ScaleValue:
                     Else
                         ScaledTestValue = Val(CleanVal) * 1000000 + 75 'convert to hz plus 75hz due to bandedge shift of 37.5Hz
 
-                        IntScaled = ScaledTestValue \ 625
-                        SimpScaled = ScaledTestValue \ 500
-                        IntDiff = ScaledTestValue - (IntScaled * 625)
-                        SimpDiff = ScaledTestValue - (SimpScaled * 500)
+                        IntScaled = ScaledTestValue \ 6250
+                        SimpScaled = ScaledTestValue \ 5000
+                        IntDiff = ScaledTestValue - (IntScaled * 6250)
+                        SimpDiff = ScaledTestValue - (SimpScaled * 5000)
                         ' On a tie the 6.25 kHz grid is preferred.
                         If IntDiff <= SimpDiff Then
                             sender.Text = Format(Math.Round(0.00625 * Math.Round(CleanVal / 0.00625, 0), 5), "###.000000")

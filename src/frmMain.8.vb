@@ -103,14 +103,12 @@ Partial Public Class frmMain
     End Function
 
     Private Sub UpdateChanCmbo()
-        ' ChanIndex counts from 1 and item positions from 0. Removing and then inserting at the
-        ' same position keeps the channel order. Both lists need at least ChanIndex items.
-        cmbSelectChan.Items.RemoveAt(ChanIndex - 1)
+        ' ChanIndex counts from 1 and item positions from 0. The entry's text is replaced where it
+        ' stands, so the selection stays as it was. Both lists need at least ChanIndex items.
         ' Frequencies are divided by 1000000 for display. For example, 146520000 shows as
         ' 146.520000 MHz.
-        Me.cmbSelectChan.Items.Insert(ChanIndex - 1, "Channel " & ChanIndex & "    TX:   " & Format(FreqCh(ChanIndex - 1, 0) / 1000000, "000.000000") & " MHz,    RX:  " & Format(FreqCh(ChanIndex - 1, 1) / 1000000, "000.000000") & " MHz")
-        cmbSelectChan2.Items.RemoveAt(ChanIndex - 1)
-        Me.cmbSelectChan2.Items.Insert(ChanIndex - 1, "Channel " & ChanIndex & "    TX:   " & Format(FreqCh(ChanIndex - 1, 0) / 1000000, "000.000000") & " MHz,    RX:  " & Format(FreqCh(ChanIndex - 1, 1) / 1000000, "000.000000") & " MHz")
+        Me.cmbSelectChan.Items(ChanIndex - 1) = "Channel " & ChanIndex & "    TX:   " & Format(FreqCh(ChanIndex - 1, 0) / 1000000, "000.000000") & " MHz,    RX:  " & Format(FreqCh(ChanIndex - 1, 1) / 1000000, "000.000000") & " MHz"
+        Me.cmbSelectChan2.Items(ChanIndex - 1) = "Channel " & ChanIndex & "    TX:   " & Format(FreqCh(ChanIndex - 1, 0) / 1000000, "000.000000") & " MHz,    RX:  " & Format(FreqCh(ChanIndex - 1, 1) / 1000000, "000.000000") & " MHz"
     End Sub
 
     Private Sub EdgeAlignEnable()

@@ -21,12 +21,42 @@ Public Class ChannelTabTests
     End Sub
 
     <Fact>
-    Public Sub ChannelModeIsSentToTheRadio()
+    Public Sub FrequencyEditsKeepTheSelectedChannelAndRoundToTheUhfGrid()
+        ReadRadio()
+        SyncLock Radio.Sent
+            Radio.Sent.Clear()
+        End SyncLock
+        Type(Form.rtbTXFreq_4, "463.75", "rtbTXFreq_4_KeyPress", "rtbTXFreq_4_Enter")
+        Type(Form.rtbRXFreq_4, "468.75", "rtbRXFreq_4_KeyPress", "rtbRXFreq_4_Enter")
+        Type(Form.rtbRXFreq_2, "451.00675", "rtbRXFreq_2_KeyPress", "rtbRXFreq_2_Enter")
+        Assert.Equal("451.006250", UI(Function() Form.rtbRXFreq_2.Text))
+        Assert.Contains("RX:  451.006250", UI(Function() CStr(Form.cmbSelectChan2.Items(1))))
+        Dim sent As String = Radio.Sent.ToString()
+        Assert.DoesNotContain("*99", sent)
+        Assert.DoesNotContain("*021F34", sent)
+    End Sub
+
+    <Fact>
+    Public Sub ChannelModeIsSentToTheRadioAndReadBack()
         ReadRadio()
         UI(Sub() Form.rbANALOGCH2.Checked = True)
         Assert.Equal("A", Record(1, &H4E, 1))
+        Click("cmdReadRadio_Click")
+        Assert.True(UI(Function() Form.rbANALOGCH2.Checked))
+        Assert.NotEqual(0, CInt(types.RadioData.ANALOGPrefs.btNXDNorANALOG(1)))
         UI(Sub() Form.rbNXDNbwNCH2.Checked = True)
         Assert.Equal("N", Record(1, &H4E, 1))
+        Assert.Equal(0, Radio.Image(&H1F62 + 8) And &H40)
+    End Sub
+
+    <Fact>
+    Public Sub CtrlShiftSTogglesTheSuperNarrowControls()
+        ReadRadio()
+        Dim before As Boolean = Company.SuperNarrowEnable
+        Press(Keys.S Or Keys.Control Or Keys.Shift)
+        Assert.NotEqual(before, Company.SuperNarrowEnable)
+        Press(Keys.S Or Keys.Control Or Keys.Shift)
+        Assert.Equal(before, Company.SuperNarrowEnable)
     End Sub
 
     <Fact>

@@ -16,6 +16,16 @@ Public Class FirmwareTests
         Radio.Version = "5.012"
     End Sub
 
+    <Fact>
+    Public Sub AltShiftF12OpensTheFirmwareFileDialog()
+        ReadRadio()
+        Dim before As Integer = Messages.Count
+        Answers.Enqueue(DialogResult.Cancel)
+        Press(Keys.F12 Or Keys.Alt Or Keys.Shift)
+        Assert.Contains(Messages.Skip(before), Function(m) m.StartsWith("Open"))
+        Assert.False(Globals.BootInProcess)
+    End Sub
+
     ' An S3 record of the given address and data, with its checksum.
     Private Function Record(address As Integer, data() As Byte) As String
         Dim bytes As New List(Of Byte) From {CByte(data.Length + 5)}

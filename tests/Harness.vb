@@ -102,6 +102,11 @@ Module Harness
            End Sub)
     End Sub
 
+    ' Presses keys on the form, as its KeyDown sees them.
+    Public Sub Press(keys As Keys)
+        UI(Sub() Form.GetType().GetMethod("frmMain_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {Form, New KeyEventArgs(keys)}))
+    End Sub
+
     ' Clicks a control: its handler runs with the control as sender.
     Public Sub Click(control As Control, handler As String)
         UI(Sub() Invoke(Form, handler, control))

@@ -209,6 +209,14 @@ Public Class Radio
                 If Transmitting Then txSeconds += (DateTime.Now - txSince).TotalSeconds
                 Transmitting = False
                 Send(Ack(cmd))
+            Case "15"
+                ' NXDN level, analog level, a zero byte and the steps, stored highest byte first.
+                For ch As Integer = 0 To 3
+                    For i As Integer = 0 To 3
+                        Image(Record(ch) + &H38 + 3 - i) = Convert.ToByte(arg.Substring(i * 2, 2), 16)
+                    Next
+                Next
+                Send(Ack(cmd))
             Case "17"
                 Dim level As Integer = CInt(arg.Substring(0, 4))
                 For ch As Integer = 0 To 3
@@ -283,7 +291,11 @@ Public Class Radio
                 Next
                 Send(Ack(cmd))
             Case "73"
-                Image(Record(CInt(arg.Substring(1))) + &H4E) = CByte(AscW("ASN"(CInt(arg.Substring(0, 1)) - 1)))
+                ' The mode lives in one state: the bandwidth letter and bit &H40 (analog) of the
+                ' channel's analog flag byte.
+                Dim ch As Integer = CInt(arg.Substring(1))
+                Image(Record(ch) + &H4E) = CByte(AscW("ASN"(CInt(arg.Substring(0, 1)) - 1)))
+                Image(&H1F62 + 8 * ch) = CByte(If(arg(0) = "1"c, Image(&H1F62 + 8 * ch) Or &H40, Image(&H1F62 + 8 * ch) And &HBF))
                 Send(Ack(cmd, 15))
             Case "77"
                 Send(Ack(cmd))
