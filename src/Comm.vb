@@ -146,23 +146,23 @@ Module Comm
 
         ii = 6
 
-        outBuf(Com_Ram_u16CommonPwrHigh) = currAlignmentData.COMNHIPWR(0)
-        outBuf(Com_Ram_u16CommonPwrHigh + 1) = currAlignmentData.COMNHIPWR(1)
+        outBuf(Com_Ram_u16CommonPwrHigh) = currAlignmentData.COMNHIPWR(1)
+        outBuf(Com_Ram_u16CommonPwrHigh + 1) = currAlignmentData.COMNHIPWR(0)
 
 
         ii = 8
-        outBuf(1180) = RadioData.ModemPrefs.Protocol
+        outBuf(Com_Ram_u8protocol) = RadioData.ModemPrefs.Protocol
         outBuf(Com_Ram_modem_baud_rate) = RadioData.ModemPrefs.ModemBaudRate
         outBuf(Com_Ram_pgmr_baud_rate) = RadioData.ModemPrefs.ModemBaudRate
-        outBuf(1183) = RadioData.ModemPrefs.OTABaudRate
-        outBuf(1184) = RadioData.ModemPrefs.PacketSize
-        outBuf(1185) = RadioData.ModemPrefs.PreambleSize
+        outBuf(Com_Ram_ota_baud_rate) = RadioData.ModemPrefs.OTABaudRate
+        outBuf(Com_Ram_packet_total_size) = RadioData.ModemPrefs.PacketSize
+        outBuf(Com_Ram_preamble_size) = RadioData.ModemPrefs.PreambleSize
 
         ' ii stays 9 from here to the end, so an error in the NXDN, analog-flag or cypher steps
         ' below is listed as "Data RX Gain".
         ii = 9
-        outBuf(1198) = currAlignmentData.Data_RX_Gain
-        outBuf(1199) = currAlignmentData.Data_RX_Offset
+        outBuf(Com_Ram_Data_u8rx_gain) = currAlignmentData.Data_RX_Gain
+        outBuf(Com_Ram_Data_u8rx_offset) = currAlignmentData.Data_RX_Offset
 
         outBuf(Com_Ram_RP_ProtocolCfg) = RadioData.ModemPrefs.RP_ProtocolCfg
 

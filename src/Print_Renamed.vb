@@ -2040,11 +2040,14 @@ Module Print_Renamed
         ' when the user cancels.
         PrintDialog1.Document = PrintDocument1
 
-        ' 2. Show the dialog
+        ' 2. Show the dialog. It may swap in its own print controller; the document gets its own
+        ' back.
+        Dim controller As Printing.PrintController = PrintDocument1.PrintController
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             ' 3. Print the page.
             PrintDocument1.Print()
         End If
+        PrintDocument1.PrintController = controller
         bRetVal = True
         PrintRadioData = bRetVal
     End Function
@@ -2108,8 +2111,8 @@ Module Print_Renamed
 
         Dim vlen As Integer
         Dim swp As Integer
-        ' Measuring uses a size of hlen by vlen, and drawing uses this rectangle of the same size,
-        ' so the characters drawn are the ones counted in charsFitted. A report line wider than
+        ' Measuring uses a size of hlen by vlen, and drawing uses this rectangle of the same size;
+        ' only the characters counted in charsFitted are drawn. A report line wider than
         ' hlen wraps onto a second printed line, which moves every later page break.
         Dim marginbounds As RectangleF
         Dim hlen As Integer
@@ -2139,7 +2142,7 @@ Module Print_Renamed
             hlen = swp
         End If
         ' Calculate number of lines per page
-        linesPerPage = CInt(vlen / myFont.Height)
+        linesPerPage = vlen \ myFont.Height
 
         ' Specify the area of the page not including margins
         marginbounds = New RectangleF(hMargin, vMargin, hlen, vlen)
@@ -2154,8 +2157,17 @@ Module Print_Renamed
                                  charsFitted, linesFilled)
 
 
+        ' A printer may measure more lines than it draws, so a page takes no more than
+        ' linesPerPage lines, and only those are drawn: every line is printed once.
+        Dim lineEnd As Integer = m
+        For lineCount As Integer = 1 To linesPerPage
+            lineEnd = InStr(lineEnd + 1, PBox.Text, vbLf)
+            If lineEnd = 0 Then Exit For
+        Next
+        If lineEnd > 0 Then charsFitted = Math.Min(charsFitted, lineEnd - m)
+
         ' Print the text
-        e.Graphics.DrawString(Mid(PBox.Text, m + 1), myFont, Brushes.Black, _
+        e.Graphics.DrawString(Mid(PBox.Text, m + 1, charsFitted), myFont, Brushes.Black, _
                            marginbounds, printFormat)
 
 

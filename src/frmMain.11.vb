@@ -168,9 +168,9 @@ Partial Public Class frmMain
                 ' The second line is skipped. The third line holds the memory image as hex pairs.
                 RXData = RRCFGFile.ReadLine
                 t = 0
-                ' c advances by 2 per pass (see the increment below). 18432 hex characters become
-                ' 9216 bytes in outBuf(0..9215).
-                For c = 1 To 18432
+                ' c advances by 2 per pass (see the increment below). 18434 hex characters become
+                ' 9217 bytes in outBuf(0..9216).
+                For c = 1 To 18434
                     If c = 7080 Then
                         Stop
                     End If
@@ -284,13 +284,13 @@ Partial Public Class frmMain
         ProgEEFLAG()
         UpdateProgressBar(ProgressBar1, ProgBar1Num)
 
-        ' The red LED word is read high byte first and sent as decimal text, e.g. &H01,&H2C ->
+        ' The red LED word is stored low byte first and sent as decimal text, e.g. &H2C,&H01 ->
         ' "*41300".
-        datastr = (outBuf(Com_ROMRedLedCntl) * 256) + outBuf(Com_ROMRedLedCntl + 1)
+        datastr = (outBuf(Com_ROMRedLedCntl + 1) * 256) + outBuf(Com_ROMRedLedCntl)
         SendCmd("*41" & datastr & vbCr, 1, 1)
         UpdateProgressBar(ProgressBar1, ProgBar1Num)
 
-        ' The green LED word is stored low byte first, the reverse of the red one.
+        ' The green LED word is stored low byte first, as the red one.
         datastr = (outBuf(Com_ROMGreenLedCntl + 1) * 256) + outBuf(Com_ROMGreenLedCntl)
         SendCmd("*42" & datastr & vbCr, 1, 1)
         UpdateProgressBar(ProgressBar1, ProgBar1Num)

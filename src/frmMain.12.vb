@@ -69,7 +69,7 @@ NXDNErr:
             Next 'next loopindex
 
             'Set power back to high as it has been stepping during loop
-            thisNum = formattedHex(outBuf(Com_Ram_u16CommonPwrHigh + 1), 2) & formattedHex(outBuf(Com_Ram_u16CommonPwrHigh), 2)
+            thisNum = formattedHex(outBuf(Com_Ram_u16CommonPwrHigh), 2) & formattedHex(outBuf(Com_Ram_u16CommonPwrHigh + 1), 2)
             SendCmd("*02" & formattedHexint(Com_Ram_u16CommonPwrHigh, 4) & thisNum & vbCr, 1, 1)
             ProgressBar1.Value += ProgBar1Num
             ProgressBar1.Refresh()

@@ -48,6 +48,27 @@ Public Class FileJobTests
     End Sub
 
     <Fact>
+    Public Sub SavedFilesKeepHighPowerAndRedLedThroughRestoreAndOpenForDisplay()
+        ReadRadio()
+        Dim saved() As String = Save("first.cfg")
+        Assert.Equal("B80B", Hex(saved(2), &H1F06, 2))
+        Assert.Equal(New String("0"c, 40), Hex(saved(2), &H49C, 20))
+        UI(Sub() Form.rbRdOff.Checked = True)
+        Radio.Image(&H1F06) = 0
+        Globals.OpenFileDialog1.FileName = IO.Path.Combine(Folder, "first.cfg")
+        Click("OpenFileToolStripMenuItem_Click")
+        Assert.Equal({1, 0, &HB8, &HB}, {Radio.Image(&H1CC4), Radio.Image(&H1CC5), Radio.Image(&H1F06), Radio.Image(&H1F07)})
+        Assert.True(UI(Function() Form.rbTX.Checked))
+        Assert.Equal(30, Val(UI(Function() Form.rtbCOMNHIPWR.Text)))
+        IO.File.WriteAllLines(IO.Path.Combine(Folder, "last.cfg"), {saved(0), saved(1), saved(2).Substring(0, 9216 * 2) & "5A"})
+        Globals.OpenFileDialog1.FileName = IO.Path.Combine(Folder, "last.cfg")
+        Click("tsmOpen4Disp_Click")
+        Assert.Equal(30, Val(UI(Function() Form.rtbCOMNHIPWR.Text)))
+        Assert.Equal(&H5A, CInt(Globals.inBuf(9216)))
+        Click("cmdReadRadio_Click")
+    End Sub
+
+    <Fact>
     Public Sub RestoreRefusesAFileOfAnotherKind()
         ReadRadio()
         Dim file As String = IO.Path.Combine(Folder, "other.cfg")
