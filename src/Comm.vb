@@ -682,7 +682,7 @@ prblm:
         ' at Com_EEchkeyDLP + 20.
         For ii = 0 To 63
             TxBaseAddress = ii * 4 + RxBaseAddress
-            RadioData.NXDNPrefs.chTXkeyDLP(ii) = (inbuf(TxBaseAddress + 3) * 16777216 + inbuf(TxBaseAddress + 2) * 65536 + inbuf(TxBaseAddress + 1) * 256 + inbuf(TxBaseAddress)).ToString
+            RadioData.NXDNPrefs.chTXkeyDLP(ii) = (CLng(inbuf(TxBaseAddress + 3)) * 16777216 + inbuf(TxBaseAddress + 2) * 65536 + inbuf(TxBaseAddress + 1) * 256 + inbuf(TxBaseAddress)).ToString
         Next ii
 
         Plus_InBuftoRadioData = True

@@ -126,7 +126,7 @@ Partial Public Class frmMain
         Keystr = RadioData.NXDNPrefs.stCypher_2(KeyIndex)
 
         ' Only a 64-character key (32 bytes in hex) is sent. Any other length sends nothing, and
-        ' the Duplicate check reads whatever Echo already holds.
+        ' the reply is looked at only when a key was sent.
         If dlgResult <> Windows.Forms.DialogResult.Cancel AndAlso Len(Keystr) = 64 Then
             TestCRC32() 'creates CRC32str and Key_image()
 
@@ -161,7 +161,7 @@ Partial Public Class frmMain
 
         End If
 
-        If InStr(Echo, "Duplicate") > 0 Then
+        If dlgResult <> Windows.Forms.DialogResult.Cancel AndAlso Len(Keystr) = 64 AndAlso InStr(Echo, "Duplicate") > 0 Then
             ' The last two characters of the reply are dropped before it is shown.
             MsgBox(Mid(Echo, 1, Len(Echo) - 2) + ". Key not programmed.", MsgBoxStyle.Information, "Duplicate Key Error!")
         Else
@@ -258,10 +258,12 @@ Partial Public Class frmMain
         temp1 = ""
         If Reading Then Exit Sub
 
-        ' List position 0 sends key 01; position 64 wraps to key 00.
+        ' List position 0 sends key 01. Key 64 sits in slot 0, as in loadKeyData and the key
+        ' commands, so position 63 ("64") sends 00; position 64 ("No Key") sends 64.
         i = eventSender.SelectedIndex + 1
 
-        If i = 65 Then i = 0
+        If i = 64 Then i = 0
+        If i = 65 Then i = 64
 
         Select Case eventSender.name
 
