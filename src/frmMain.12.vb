@@ -425,8 +425,9 @@ NXDNErr:
         Dim k As Short
 
         ' A zero entry deletes the row at PwrTblFreqIndex. Rows above it slide down, the old last
-        ' slot is cleared and LastFreq shrinks by one.
+        ' slot is cleared and LastFreq shrinks by one. With no row selected, nothing is deleted.
         If Val(sender.Text) = 0 Then
+            If PwrTblFreqIndex > LastFreq Then Exit Sub
             'this scenario starts deleting an entire line (power levels and the associated frequency
             'Move the higher entries down over the deleted one
             For i = PwrTblFreqIndex To 3 Step 1
@@ -589,6 +590,8 @@ NXDNErr:
 
         'Check that the Value of the text box is not zero
         If Val(sender.Text) = 0 Then
+            ' With no level selected, nothing is deleted.
+            If PwrTblPwrLvlIndex > LastPower Then Exit Sub
             'Delete the current power level by shifting all values down
             LastPower = LastPower - 1
             For pwrtblindex = PwrTblPwrLvlIndex To 12

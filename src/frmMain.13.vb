@@ -74,8 +74,7 @@ Partial Public Class frmMain
                 Dim tmpchan As Short
                 Dim formattedFreq As String
                 tmpchan = 0
-                ' tmpchan starts at 0 and is passed to ReadRadioStatus. It then indexes
-                ' cmbSelectChan below.
+                ' tmpchan starts at 0 and is passed to ReadRadioStatus.
                 Call ReadRadioStatus(tmpchan, "")
 
                 ' The value is scaled by 10^6 and sent as decimal text, so 450.125 becomes
@@ -90,9 +89,8 @@ Partial Public Class frmMain
                     MsgBox("Did not set RX Freq.")
                 End If
 
-                ' If the item lacks "RX: ", InStr returns 0 and the text is taken from the fifth
-                ' character on.
-                rtbRX_AlignFreq.Text = Mid(cmbSelectChan.Items(tmpchan).ToString, InStr(cmbSelectChan.Items(tmpchan).ToString, "RX: ") + 5)
+                ' The frequency shown is the one the radio was just tuned to.
+                rtbRX_AlignFreq.Text = Format(formattedFreq / 10 ^ 6, "000.000000") & " MHz"
 
                 rtbRX_AlignFreq.SelectionAlignment = HorizontalAlignment.Center
         End Select

@@ -378,14 +378,17 @@ Partial Public Class frmMain
 
             cmdMonitor.Enabled = True
 
-            ' The warning is shown until it is accepted once. Cancel keeps alignwarn set, returns
-            ' to the previous tab, and leaves tcMainIndex unchanged.
+            ' The warning is shown until it is accepted once. Cancel keeps alignwarn set, cancels
+            ' the change of tab, and leaves tcMainIndex unchanged.
             If alignwarn = True Then
                 Warnformtxt = "Warning! Changing the radio parameters from the factory preset" & Chr(13) & "defaults may reduce the radio's performance or render it inoperative."
 
                 ReturnGGE = MsgBox(Warnformtxt, MsgBoxStyle.OkCancel, "Warning!")
                 If ReturnGGE = vbCancel Then
-                    tcMain.SelectedIndex = tcMainIndex
+                    ' Under Mono the tab strip is drawn again only when asked.
+                    e.Cancel = True
+                    tcMain.Invalidate()
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
 

@@ -187,10 +187,10 @@ Partial Public Class frmMain
 
         rtbLoSqSet.SelectionAlignment = HorizontalAlignment.Center
 
-        ' The sign comes from bit 7 of the low byte, and only then is the full 16-bit word
+        ' The sign comes from bit 7 of the high byte, and only then is the full 16-bit word
         ' negated. For (0,0)=&HFB and (0,1)=&HFF the word is 65531 and the trim is -5. The
-        ' positive branch ignores byte 1, so positive trims run from 0 to 127.
-        If currAlignmentData.TX_FR_REF(0, 0) And &H80 Then ' sign bit on
+        ' positive branch reads the low byte, so positive trims run from 0 to 255.
+        If currAlignmentData.TX_FR_REF(0, 1) And &H80 Then ' sign bit on
             tempTXValue = (currAlignmentData.TX_FR_REF(0, 1) * 256) + currAlignmentData.TX_FR_REF(0, 0)
             tmptempval = (((Not tempTXValue) And 65535) + 1) * -1
         Else
@@ -202,7 +202,7 @@ Partial Public Class frmMain
 
         Dim tempRXValue As Integer
 
-        If currAlignmentData.RX_FR_REF(0, 0) And &H80 Then ' sign bit on
+        If currAlignmentData.RX_FR_REF(0, 1) And &H80 Then ' sign bit on
             tempRXValue = (currAlignmentData.RX_FR_REF(0, 1) * 256) + currAlignmentData.RX_FR_REF(0, 0)
             tmptempval = (((Not tempRXValue) And 65535) + 1) * -1
         Else
@@ -512,6 +512,9 @@ Partial Public Class frmMain
                 Next j
             Next i
         End With
+        ' Under Mono the AllCells and AutoSizeToAllHeaders modes are not applied by themselves.
+        dgvPwrPot.AutoResizeColumns()
+        dgvPwrPot.AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
 
     End Sub
 

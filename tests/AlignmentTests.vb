@@ -47,11 +47,27 @@ Public Class AlignmentTests
     End Sub
 
     <Fact>
-    Public Sub FrequencyTrimIsSentAndStoredSigned()
+    Public Sub CancelOnTheWarningKeepsThePreviousPage()
+        ReadRadio()
+        Globals.alignwarn = True
+        Answers.Enqueue(DialogResult.Cancel)
+        UI(Sub() Form.tcMain.SelectedIndex = 6)
+        Assert.Equal(0, UI(Function() Form.tcMain.SelectedIndex))
+        Assert.False(UI(Function() Form.tcMain.TabPages(6).Visible))
+        Assert.True(Globals.alignwarn)
+    End Sub
+
+    <Fact>
+    Public Sub FrequencyTrimIsSentAndReadBackSigned()
         OpenAlignment(0)
         Type(Form.rtbTXFreq, "-20", "rtbTXFreq_KeyPress", "rtb_Enter")
         Assert.Contains("*16-0020", Sent())
         Assert.Equal({&HEC, &HFF}, {CInt(types.currAlignmentData.TX_FR_REF(0, 0)), CInt(types.currAlignmentData.TX_FR_REF(0, 1))})
+        Type(Form.rtbTXFreq, "128", "rtbTXFreq_KeyPress", "rtb_Enter")
+        Type(Form.rtbRXFreq, "-127", "rtbRXFreq_KeyPress", "rtbRXFreq_Enter")
+        Click("cmdCommitROM_Click")
+        Click("cmdReadRadio_Click")
+        Assert.Equal({"128", "-127"}, UI(Function() {Form.rtbTXFreq.Text, Form.rtbRXFreq.Text}))
         LeaveAlignment()
     End Sub
 
@@ -70,9 +86,24 @@ Public Class AlignmentTests
     End Sub
 
     <Fact>
+    Public Sub PowerTableEnterWithNoRowSelectedDeletesNothingAndTheGridIsReadable()
+        OpenAlignment(1)
+        Dim table() As Byte = Radio.Image.Skip(&H1E92).Take(&H1F04 - &H1E92).ToArray()
+        Assert.Equal("Not Selected or Add", UI(Function() Form.cmbPwrTblFreq.Text))
+        Type(Form.cmbPwrTblFreq, "", "cmbPwrTblFreq_KeyPress")
+        Type(Form.cmbPwrTblPwrLvl, "", "cmbPwrTblPwrLvl_KeyPress")
+        Assert.Equal(table, Radio.Image.Skip(&H1E92).Take(&H1F04 - &H1E92).ToArray())
+        Dim grid As DataGridView = Form.dgvPwrPot
+        Assert.True(UI(Function() grid.RowHeadersWidth > TextRenderer.MeasureText("455000000", grid.Font).Width))
+        Assert.True(UI(Function() grid.Columns(2).Width > TextRenderer.MeasureText("100", grid.Font).Width))
+        LeaveAlignment()
+    End Sub
+
+    <Fact>
     Public Sub CarrierDetectCalibrationTunesToTheMiddleFrequency()
         OpenAlignment(2)
         Assert.Contains("*09460000000t", Sent())
+        Assert.StartsWith("460.000000", UI(Function() Form.rtbRX_AlignFreq.Text))
         Click("btCD_CAL_LOW_Click")
         Click("btCD_CAL_HI_Click")
         Assert.Equal(65536 - 1100, BitConverter.ToUInt16(Radio.Image, &H1F28))

@@ -217,6 +217,12 @@ Public Class Radio
                     Next
                 Next
                 Send(Ack(cmd))
+            Case "16"
+                ' Frequency trim: the TX word while keyed, else the RX word, in every channel.
+                For ch As Integer = 0 To 3
+                    SetWord(Record(ch) + If(Transmitting, &H30, &H32), CInt(arg) And &HFFFF)
+                Next
+                Send(Ack(cmd))
             Case "17"
                 Dim level As Integer = CInt(arg.Substring(0, 4))
                 For ch As Integer = 0 To 3
