@@ -1099,9 +1099,10 @@ oops:
         frmMain.SerialPort1.DiscardInBuffer()
         frmMain.SerialPort1.DiscardOutBuffer()
 
+        ' A radio still in its bootloader (its last reply says boot) is not asked again.
         If Not Read_FWVer() Then
             Thread.Sleep(100)
-            If Not Read_FWVer() Then
+            If InStr(Echo, "boot") > 0 OrElse Not Read_FWVer() Then
                 Exit Function
             End If
         End If
@@ -1209,8 +1210,8 @@ NotEcho:
     ''' <summary>
     ''' Sends *06 and waits up to 1 s for 14 bytes. A reply containing "boot" means only the
     ''' bootloader is running. The user may then flash new firmware, after which the port is
-    ''' reopened at ComSpeed and True is returned without reading a version or choosing an address
-    ''' map.
+    ''' reopened at ComSpeed and False is returned without reading a version or choosing an address
+    ''' map: the radio is read once it runs its application.
     ''' </summary>
     Public Function Read_FWVer() As Boolean
         On Error GoTo oops
@@ -1223,7 +1224,6 @@ NotEcho:
             response = MsgBox("Running Bootloader. No Application found. Should a new application be programmed?", MsgBoxStyle.YesNo)
             If response = Windows.Forms.DialogResult.Yes Then
                 frmMain.UpgradeFirmwareMK10FX512("")
-                Read_FWVer = True
                 SetSerialPort(ComSpeed)
                 Exit Function
             Else

@@ -30,7 +30,7 @@ Module Flashing_Firmware
 
     '********************************************************
 
-    Sub Process_Boot_srec(ByVal File_name As String)
+    Function Process_Boot_srec(ByVal File_name As String) As Boolean
         Dim Flash_crc, record_crc, Iline As Integer
         Dim temp1, Current_Line, temp As String
         Dim Mbyte As Byte
@@ -72,7 +72,7 @@ Module Flashing_Firmware
                             Flash_crc = Flash_crc + record_crc
                             If PflashAddress < 0 Or PflashAddress > UBound(Srec_image) Then
                                 MsgBox("Address out of range at line =" & Str(line) & ". Address =0x" & Hex(PflashAddress))
-                                Exit Sub
+                                Exit Function
                             End If
                             Srec_image(PflashAddress) = hex2num(UCase(Strings.Mid(Current_Line, 11 + data_byte, 2)))
                             If PflashAddress > LastRecord Then
@@ -87,7 +87,7 @@ Module Flashing_Firmware
 
                         If Flash_crc <> 0 Then
                             MsgBox("Failed Checksum at line =" & Str(line) & ". Address =0x" & Hex(Address))
-                            Exit Sub
+                            Exit Function
                         End If
 
                     ElseIf Strings.Mid(Current_Line, 1, 2) = "S3" Then    ' *************** S3 records *************************
@@ -103,7 +103,7 @@ Module Flashing_Firmware
                                 Flash_crc = Flash_crc + record_crc
                                 If PflashAddress < 0 Or PflashAddress > UBound(Srec_image) Then
                                     MsgBox("Address out of range at line =" & Str(line) & ". Address =0x" & Hex(PflashAddress))
-                                    Exit Sub
+                                    Exit Function
                                 End If
                                 Srec_image(PflashAddress) = hex2num(UCase(Strings.Mid(Current_Line, 13 + data_byte, 2)))
                                 If PflashAddress > LastRecord Then
@@ -117,7 +117,7 @@ Module Flashing_Firmware
                             Flash_crc = (Flash_crc + record_crc + 1) And &HFF     ' Complement record checksum                        
                             If Flash_crc <> 0 Then
                                 MsgBox("Failed Checksum at line =" & Str(line) & ". Address =0x" & Hex(Address))
-                                Exit Sub
+                                Exit Function
                             End If
                         End If
                     End If
@@ -125,12 +125,13 @@ Module Flashing_Firmware
             Loop
             If LastRecord - Start_of_App < 15 Then
                 MsgBox("Not enough firmware data from address 0x" & Hex(Start_of_App))
-                Exit Sub
+                Exit Function
             End If
             Replace_CRC32()
             ProcessFlash()
+            Process_Boot_srec = True
         End If
-    End Sub
+    End Function
 
     '**************************************************************************************************************************
     '
@@ -532,7 +533,7 @@ Module Flashing_Firmware
         Dim Temp1, char1 As String
 
         UpgradeDispFirmwareBoot = False
-        Process_Boot_srec(fWareName)
+        If Not Process_Boot_srec(fWareName) Then Exit Function
         If debugBoot Then Return True
         path = My.Application.Info.DirectoryPath
         fWareName = path & "\Srec_image.txt"

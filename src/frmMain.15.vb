@@ -54,7 +54,8 @@ StartUpgrade:
                     reader.Close()
                     'need to process the s-record loader
 
-                    Call Process_Boot_srec(FileName) 'handle RF Freq and other setup variables
+                    ' A file that fails the checks has shown its message; nothing is sent.
+                    If Not Process_Boot_srec(FileName) Then Exit Do 'handle RF Freq and other setup variables
                     ' ProcessFlash writes it in the program's folder, not the folder of the chosen
                     ' file.
                     FileName = My.Application.Info.DirectoryPath & "\Srec_image.txt" ' the processed SREC values to be sent to mcu

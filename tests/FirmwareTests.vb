@@ -34,12 +34,29 @@ Public Class FirmwareTests
         Return "S3" & String.Concat(bytes.Select(Function(b) b.ToString("X2"))) & (255 - (bytes.Sum(Function(b) CInt(b)) And 255)).ToString("X2")
     End Function
 
+    ' Read Radio with only the bootloader running, answered Yes and given the file; what the
+    ' stand-in was sent meanwhile.
+    Private Function ReadFromBootloader(file As String) As String
+        Dim before As Integer
+        SyncLock Radio.Sent
+            before = Radio.Sent.Length
+        End SyncLock
+        Answers.Enqueue(DialogResult.Yes)
+        FileToOpen = file
+        Click("cmdReadRadio_Click")
+        SyncLock Radio.Sent
+            Return Radio.Sent.ToString().Substring(before)
+        End SyncLock
+    End Function
+
     <Fact>
-    Public Sub BootloaderOnlyRadioTakesTheSRecordsAndRunsTheNewApplication()
+    Public Sub BootloaderOnlyRadioRefusesBadFilesThenTakesTheSRecords()
         ReadRadio()
+        Radio.BootOnly = True
+        Radio.Uploaded.Clear()
         Dim wrong As String = IO.Path.Combine(Folder, "other.txt")
         IO.File.WriteAllLines(wrong, {"RADIOTYPE=OTHER", Record(&H8000, {1, 2, 3})})
-        UI(Function() Form.UpgradeFirmwareMK10FX512(wrong))
+        Assert.DoesNotContain("*05", ReadFromBootloader(wrong))
         Assert.Contains(Messages, Function(m) m.Contains("wrong radio type"))
 
         Dim app() As Byte = Enumerable.Range(0, 100).Select(Function(i) CByte(65 + i Mod 26)).ToArray()
@@ -49,17 +66,26 @@ Public Class FirmwareTests
             lines.Add(Record(&H8000 + at, app.Skip(at).Take(16).ToArray()))
         Next
         lines.Add("S70500008000" & (255 - ((5 + &H80) And 255)).ToString("X2"))
+        Dim bad As String = IO.Path.Combine(Folder, "bad.txt")
+        Dim badLines As New List(Of String)(lines)
+        badLines(3) = badLines(3).Substring(0, badLines(3).Length - 1) & If(badLines(3).EndsWith("0"), "1", "0")
+        IO.File.WriteAllLines(bad, badLines)
+        Dim sent As String = ReadFromBootloader(bad)
+        Assert.Contains(Messages, Function(m) m.Contains("Failed Checksum at line"))
+        Assert.DoesNotContain("*77", sent)
+        Assert.Empty(Radio.Uploaded)
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("Upgrade firmware complete"))
+
         Dim file As String = IO.Path.Combine(Folder, "firmware.txt")
         IO.File.WriteAllLines(file, lines)
-        Radio.BootOnly = True
-        Radio.Uploaded.Clear()
-        Answers.Enqueue(DialogResult.Yes)
-        FileToOpen = file
-        Click("cmdReadRadio_Click")
+        ReadFromBootloader(file)
+        Assert.Contains(Messages, Function(m) m.Contains("Upgrade firmware complete"))
         Assert.False(Radio.BootOnly)
-        Assert.Equal("6.001", Radio.Version)
         Assert.Equal(app(99), Radio.Uploaded.Last())
         Assert.False(Globals.BootInProcess)
+        Click("cmdReadRadio_Click")
+        Assert.Equal("6.001", Radio.Version)
+        Assert.Equal(CSng("6.001").ToString(), UI(Function() Form.lblFirmware.Text))
         Assert.Contains("N360G00042", UI(Function() Form.lblSN.Text))
         Radio.Version = "5.012"
     End Sub

@@ -105,11 +105,11 @@ Public Class RadioJobTests
     End Sub
 
     <Fact>
-    Public Sub TerminalModeSendsKeysAndShowsTheReply()
+    Public Sub TerminalModeSendsKeysAndShowsTheReplyAfterOneTheRadioCannotParse()
         ReadRadio()
         Click("TerminalModeToolStripMenuItem_Click")
         UI(Sub()
-               For Each key As Char In "*06" & vbCr
+               For Each key As Char In "*05" & vbCr & "*06" & vbCr
                    Form.GetType().GetMethod("rtbTerminal_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {Form.rtbTerminal, New KeyPressEventArgs(key)})
                Next
            End Sub)

@@ -113,7 +113,12 @@ Public Class Radio
             If c = "$"c Then
                 Send("OK")
             ElseIf c = vbCr OrElse (c = vbLf AndAlso BootOnly) Then
-                If line.Length > 0 Then Execute(line.ToString())
+                ' A command that cannot be parsed is answered as an unknown one.
+                Try
+                    If line.Length > 0 Then Execute(line.ToString())
+                Catch ex As Exception
+                    Send(Ack(line.ToString()))
+                End Try
                 line.Clear()
             ElseIf c <> vbLf Then
                 line.Append(c)
