@@ -126,7 +126,8 @@ Partial Public Class frmMain
         Keystr = RadioData.NXDNPrefs.stCypher_2(KeyIndex)
 
         ' Only a 64-character key (32 bytes in hex) is sent. Any other length sends nothing, and
-        ' the reply is looked at only when a key was sent.
+        ' Echo is cleared first, so the Duplicate check below sees only this key's reply.
+        Echo = ""
         If dlgResult <> Windows.Forms.DialogResult.Cancel AndAlso Len(Keystr) = 64 Then
             TestCRC32() 'creates CRC32str and Key_image()
 
@@ -161,7 +162,7 @@ Partial Public Class frmMain
 
         End If
 
-        If dlgResult <> Windows.Forms.DialogResult.Cancel AndAlso Len(Keystr) = 64 AndAlso InStr(Echo, "Duplicate") > 0 Then
+        If InStr(Echo, "Duplicate") > 0 Then
             ' The last two characters of the reply are dropped before it is shown.
             MsgBox(Mid(Echo, 1, Len(Echo) - 2) + ". Key not programmed.", MsgBoxStyle.Information, "Duplicate Key Error!")
         Else
