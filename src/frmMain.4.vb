@@ -276,8 +276,10 @@ Partial Public Class frmMain
                 inBuf(i) = outBuf(i)
             Next i
 
+            Reading = True
             Plus_InBuftoRadioData(RadioData, Globals.inBuf)
             LoadMainFormData_Plus()
+            Reading = False
         End If
     End Sub
 

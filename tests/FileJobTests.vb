@@ -69,6 +69,33 @@ Public Class FileJobTests
     End Sub
 
     <Fact>
+    Public Sub OpenForDisplaySendsNothingToTheRadio()
+        ReadRadio()
+        Save("display.cfg")
+        UI(Sub()
+               Form.rbRdOff.Checked = True
+               Form.rbRXData.Checked = True
+               Form.rbPTT_Pol_Lo.Checked = True
+           End Sub)
+        SyncLock Radio.Sent
+            Radio.Sent.Clear()
+        End SyncLock
+        Globals.OpenFileDialog1.FileName = IO.Path.Combine(Folder, "display.cfg")
+        Click("tsmOpen4Disp_Click")
+        Assert.Equal({True, True, True}, UI(Function() {Form.rbTX.Checked, Form.rbCarDet.Checked, Form.rbPTT_Pol_Hi.Checked}))
+        SyncLock Radio.Sent
+            Assert.DoesNotMatch("\*(41|42|02|70|99)", Radio.Sent.ToString())
+        End SyncLock
+        Click("cmdReadRadio_Click")
+        Assert.Equal({True, True, True}, UI(Function() {Form.rbRdOff.Checked, Form.rbRXData.Checked, Form.rbPTT_Pol_Lo.Checked}))
+        UI(Sub()
+               Form.rbTX.Checked = True
+               Form.rbCarDet.Checked = True
+               Form.rbPTT_Pol_Hi.Checked = True
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RestoreRefusesAFileOfAnotherKind()
         ReadRadio()
         Dim file As String = IO.Path.Combine(Folder, "other.cfg")
