@@ -71,12 +71,10 @@ Public Class FileJobTests
     <Fact>
     Public Sub OpenForDisplaySendsNothingToTheRadio()
         ReadRadio()
+        Dim choose = Sub(buttons() As RadioButton) UI(Sub() Array.ForEach(buttons, Sub(b) b.Checked = True))
+        choose({Form.rbTX, Form.rbCarDet, Form.rbPTT_Pol_Hi})
         Save("display.cfg")
-        UI(Sub()
-               Form.rbRdOff.Checked = True
-               Form.rbRXData.Checked = True
-               Form.rbPTT_Pol_Lo.Checked = True
-           End Sub)
+        choose({Form.rbRdOff, Form.rbRXData, Form.rbPTT_Pol_Lo})
         SyncLock Radio.Sent
             Radio.Sent.Clear()
         End SyncLock
@@ -88,11 +86,7 @@ Public Class FileJobTests
         End SyncLock
         Click("cmdReadRadio_Click")
         Assert.Equal({True, True, True}, UI(Function() {Form.rbRdOff.Checked, Form.rbRXData.Checked, Form.rbPTT_Pol_Lo.Checked}))
-        UI(Sub()
-               Form.rbTX.Checked = True
-               Form.rbCarDet.Checked = True
-               Form.rbPTT_Pol_Hi.Checked = True
-           End Sub)
+        choose({Form.rbTX, Form.rbCarDet, Form.rbPTT_Pol_Hi})
     End Sub
 
     <Fact>
