@@ -551,6 +551,9 @@ NXDNErr:
                 cmbSelectChan2.SelectedIndex = 4
             End If
 
+            ' SortPwrTblbyFreq uses this index to decide between delete, replace and insert.
+            PwrTblFreqIndex = cmbPwrTblFreq.SelectedIndex
+
             ' This text marks the placeholder entry, so there is nothing to load.
             If cmbPwrTblFreq.Text = "Not Selected or Add" Then Exit Sub
 
@@ -563,8 +566,6 @@ NXDNErr:
             rtbPwrTblPot.Text = CStr(PwrTblPot(cmbPwrTblFreq.SelectedIndex, cmbPwrTblPwrLvl.SelectedIndex))
             rtbPwrTblPot.SelectionAlignment = HorizontalAlignment.Center
             hsPwrTblPot.Value = PwrTblPot(cmbPwrTblFreq.SelectedIndex, cmbPwrTblPwrLvl.SelectedIndex)
-            ' SortPwrTblbyFreq uses this index to decide between delete, replace and insert.
-            PwrTblFreqIndex = cmbPwrTblFreq.SelectedIndex
 
             'Send Power Table Freq to CTX
             SendCmd("*09" & CStr(PwrTblFreq(cmbPwrTblFreq.SelectedIndex)) & "t" & vbCr, 15, 2)

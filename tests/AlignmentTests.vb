@@ -87,12 +87,27 @@ Public Class AlignmentTests
 
     <Fact>
     Public Sub PowerTableEnterWithNoRowSelectedDeletesNothingAndTheGridIsReadable()
+        ReadRadio()
+        Dim defaults As String = IO.File.ReadAllLines(DefaultImage)(2)
+        For a As Integer = &H1E92 To &H1F03
+            Radio.Image(a) = Convert.ToByte(defaults.Substring(a * 2, 2), 16)
+        Next
+        Click("cmdReadRadio_Click")
         OpenAlignment(1)
         Dim table() As Byte = Radio.Image.Skip(&H1E92).Take(&H1F04 - &H1E92).ToArray()
+        UI(Sub() Form.cmbPwrTblFreq.SelectedIndex = 1)
+        UI(Sub() Form.cmbPwrTblFreq.SelectedIndex = 2)
         Assert.Equal("Not Selected or Add", UI(Function() Form.cmbPwrTblFreq.Text))
         Type(Form.cmbPwrTblFreq, "", "cmbPwrTblFreq_KeyPress")
         Type(Form.cmbPwrTblPwrLvl, "", "cmbPwrTblPwrLvl_KeyPress")
         Assert.Equal(table, Radio.Image.Skip(&H1E92).Take(&H1F04 - &H1E92).ToArray())
+        UI(Sub() Form.cmbPwrTblFreq.SelectedIndex = 0)
+        UI(Sub() Form.cmbPwrTblFreq.SelectedIndex = 2)
+        Type(Form.cmbPwrTblFreq, "460000000", "cmbPwrTblFreq_KeyPress")
+        Assert.Equal({455000000, 460000000, 465000000}, {0, 4, 8}.Select(Function(o) BitConverter.ToInt32(Radio.Image, &H1EF0 + o)))
+        UI(Sub() Form.cmbPwrTblFreq.SelectedIndex = 0)
+        Type(Form.cmbPwrTblFreq, "0", "cmbPwrTblFreq_KeyPress")
+        Assert.Equal({460000000, 465000000, 0}, {0, 4, 8}.Select(Function(o) BitConverter.ToInt32(Radio.Image, &H1EF0 + o)))
         Dim grid As DataGridView = Form.dgvPwrPot
         Assert.True(UI(Function() grid.RowHeadersWidth > TextRenderer.MeasureText("455000000", grid.Font).Width))
         Assert.True(UI(Function() grid.Columns(2).Width > TextRenderer.MeasureText("100", grid.Font).Width))
