@@ -107,8 +107,9 @@ Partial Public Class frmMain
         ' stands, so the selection stays as it was. Both lists need at least ChanIndex items.
         ' Frequencies are divided by 1000000 for display. For example, 146520000 shows as
         ' 146.520000 MHz.
-        Me.cmbSelectChan.Items(ChanIndex - 1) = "Channel " & ChanIndex & "    TX:   " & Format(FreqCh(ChanIndex - 1, 0) / 1000000, "000.000000") & " MHz,    RX:  " & Format(FreqCh(ChanIndex - 1, 1) / 1000000, "000.000000") & " MHz"
-        Me.cmbSelectChan2.Items(ChanIndex - 1) = "Channel " & ChanIndex & "    TX:   " & Format(FreqCh(ChanIndex - 1, 0) / 1000000, "000.000000") & " MHz,    RX:  " & Format(FreqCh(ChanIndex - 1, 1) / 1000000, "000.000000") & " MHz"
+        Dim entry As String = "Channel " & ChanIndex & "    TX:   " & Format(FreqCh(ChanIndex - 1, 0) / 1000000, "000.000000") & " MHz,    RX:  " & Format(FreqCh(ChanIndex - 1, 1) / 1000000, "000.000000") & " MHz"
+        Me.cmbSelectChan.Items(ChanIndex - 1) = entry
+        Me.cmbSelectChan2.Items(ChanIndex - 1) = entry
     End Sub
 
     Private Sub EdgeAlignEnable()
