@@ -13,12 +13,6 @@ Public Class AlignmentTests
         UI(Sub() Form.tcMain.SelectedIndex = 0)
     End Sub
 
-    Private Function Sent() As String
-        SyncLock Radio.Sent
-            Return Radio.Sent.ToString()
-        End SyncLock
-    End Function
-
     <Fact>
     Public Sub EdgeChoiceTunesAndAutoDeviationAndBalanceFillTheTables()
         OpenAlignment(0)

@@ -31,9 +31,8 @@ Public Class ChannelTabTests
         Type(Form.rtbRXFreq_2, "451.00675", "rtbRXFreq_2_KeyPress", "rtbRXFreq_2_Enter")
         Assert.Equal("451.006250", UI(Function() Form.rtbRXFreq_2.Text))
         Assert.Contains("RX:  451.006250", UI(Function() CStr(Form.cmbSelectChan2.Items(1))))
-        Dim sent As String = Radio.Sent.ToString()
-        Assert.DoesNotContain("*99", sent)
-        Assert.DoesNotContain("*021F34", sent)
+        Assert.DoesNotContain("*99", Sent())
+        Assert.DoesNotContain("*021F34", Sent())
     End Sub
 
     <Fact>

@@ -81,9 +81,7 @@ Public Class FileJobTests
         Globals.OpenFileDialog1.FileName = IO.Path.Combine(Folder, "display.cfg")
         Click("tsmOpen4Disp_Click")
         Assert.Equal({True, True, True}, UI(Function() {Form.rbTX.Checked, Form.rbCarDet.Checked, Form.rbPTT_Pol_Hi.Checked}))
-        SyncLock Radio.Sent
-            Assert.DoesNotMatch("\*(41|42|02|70|99)", Radio.Sent.ToString())
-        End SyncLock
+        Assert.DoesNotMatch("\*(41|42|02|70|99)", Sent())
         Click("cmdReadRadio_Click")
         Assert.Equal({True, True, True}, UI(Function() {Form.rbRdOff.Checked, Form.rbRXData.Checked, Form.rbPTT_Pol_Lo.Checked}))
         choose({Form.rbTX, Form.rbCarDet, Form.rbPTT_Pol_Hi})

@@ -37,16 +37,11 @@ Public Class FirmwareTests
     ' Read Radio with only the bootloader running, answered Yes and given the file; what the
     ' stand-in was sent meanwhile.
     Private Function ReadFromBootloader(file As String) As String
-        Dim before As Integer
-        SyncLock Radio.Sent
-            before = Radio.Sent.Length
-        End SyncLock
+        Dim before As Integer = Sent().Length
         Answers.Enqueue(DialogResult.Yes)
         FileToOpen = file
         Click("cmdReadRadio_Click")
-        SyncLock Radio.Sent
-            Return Radio.Sent.ToString().Substring(before)
-        End SyncLock
+        Return Sent().Substring(before)
     End Function
 
     <Fact>

@@ -102,6 +102,13 @@ Module Harness
            End Sub)
     End Sub
 
+    ' What the radio stand-in has received so far.
+    Public Function Sent() As String
+        SyncLock Radio.Sent
+            Return Radio.Sent.ToString()
+        End SyncLock
+    End Function
+
     ' Presses keys on the form, as its KeyDown sees them.
     Public Sub Press(keys As Keys)
         UI(Sub() Form.GetType().GetMethod("frmMain_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {Form, New KeyEventArgs(keys)}))
