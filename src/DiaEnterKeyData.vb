@@ -130,6 +130,7 @@ Public Class DiaEnterKeyData
             End If
 
         Loop
+        rand_generator.Dispose()
 
         ' The digit string is split into characters 1-16, 17-32, 33-48 and 49-64, one slice per
         ' box.
