@@ -19,18 +19,18 @@ Module DiskLayer
             SaveFileDialog2.Filter = "Repeater Data Files (*.rdf)|*.rdf"
 
         End If
-        SaveFileDialog1.FilterIndex = 1
+        SaveFileDialog2.FilterIndex = 1
         If SaveFileDialog2.InitialDirectory = "" Then
             SaveFileDialog2.InitialDirectory = Application.StartupPath
             OpenFileDialog2.InitialDirectory = Application.StartupPath
         End If
         OpenFileDialog2.InitialDirectory = SaveFileDialog2.InitialDirectory
         SaveFileDialog2.InitialDirectory = SaveFileDialog2.InitialDirectory
-        If (SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            FileName = SaveFileDialog1.FileName
-            ' Any dot in the full path, including one in a folder name, counts as an extension and
-            ' stops .ccf or .rdf from being appended.
-            If InStr(FileName, ".") = 0 Then
+        If (SaveFileDialog2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            FileName = SaveFileDialog2.FileName
+            ' Only an extension on the file name itself, not a dot in a folder name, stops .ccf or
+            ' .rdf from being appended.
+            If System.IO.Path.GetExtension(FileName) = "" Then
                 If (frmMain.cbCCmode.Checked) Then
                     FileName &= ".ccf"
                 Else
@@ -70,6 +70,11 @@ Module DiskLayer
                 FileHeader(30) = Asc(Mid$(fwVersion, 2, 1))
                 FileHeader(31) = Asc(Mid$(fwVersion, 3, 1))
                 FileHeader(32) = Asc(Mid$(fwVersion, 4, 1))
+            Else
+                FileHeader(29) = 0
+                FileHeader(30) = 0
+                FileHeader(31) = 0
+                FileHeader(32) = 0
             End If
             For i As Integer = 33 To 43
                 FileHeader(i) = 0  'Filler
@@ -119,14 +124,17 @@ Module DiskLayer
             OpenFileDialog2.InitialDirectory = System.IO.Path.GetDirectoryName(OpenFileDialog2.FileName)
             FileName = OpenFileDialog2.FileName
 
-            Using br As BinaryReader = New BinaryReader(File.Open(FileName, FileMode.Open))
+            Using br As BinaryReader = New BinaryReader(File.Open(FileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
 
-                ' A file shorter than the 48-byte header throws here, because these reads are not
-                ' caught.
-                For i As Integer = 0 To 47
+                ' A file shorter than the 48-byte header returns False here.
+                Try
+                    For i As Integer = 0 To 47
 
-                    TestData(i) = br.ReadByte()
-                Next i
+                        TestData(i) = br.ReadByte()
+                    Next i
+                Catch ex As EndOfStreamException
+                    Return False
+                End Try
 
                 For i As Integer = 0 To 1675
                     ' Missing data bytes read as zero, so a short file is padded rather than
