@@ -53,6 +53,10 @@ Module Print_Renamed
         ' Hides the dialog's Network button.
         PageSetupDialog1.ShowNetwork = False
         Dim result As DialogResult = PageSetupDialog1.ShowDialog()
+        If result = DialogResult.OK Then
+            PrintDocument1.DefaultPageSettings = PageSetupDialog1.PageSettings
+            PrintDocument1.PrinterSettings = PageSetupDialog1.PrinterSettings
+        End If
 
     End Sub
 
@@ -392,7 +396,6 @@ Module Print_Renamed
                     strPrtWidth = 83
                     Call PadwithSpaces(txpwrstr, strPrtWidth)
                     txpwrstr = txpwrstr & strNxdnRan & vbCrLf
-                    TextLine = TextLine + 1
                     ' Squelch index 0 shows neither value, 1 shows only the RX RAN, 2 shows only
                     ' the group ID, and 3 shows both. Any other index, including -1 for no
                     ' selection, leaves both fields blank.
@@ -1742,10 +1745,10 @@ Module Print_Renamed
                 For j = 0 To 12
                     ' This loop has to run after both loops above, because it reads LastPower and
                     ' LastFreq. A zero inside the filled area prints as "0" and a zero outside it
-                    ' prints blank. Both comparisons are strict. With LastPower = 5 and LastFreq =
-                    ' 2, a zero at (1, 3) prints 0, while zeros at (2, 3) and (1, 5) print blank.
+                    ' prints blank. Both comparisons include the last index. With LastPower = 5 and LastFreq =
+                    ' 2, zeros at (1, 3), (2, 3) and (1, 5) print 0, while zeros at (3, 3) and (1, 6) print blank.
                     If PwrTblPot(i, j) = 0 Then
-                        If j < LastPower And i < LastFreq Then
+                        If j <= LastPower And i <= LastFreq Then
                             pot(i, j) = "0"
                         Else
                             pot(i, j) = ""
@@ -1759,7 +1762,7 @@ Module Print_Renamed
             'row (frequency band)
             'column (13 power level)
             ipwrlevelstr = ifreqstrARRAY(0)
-            ' Row 0 is always printed, even when its frequency label is blank. Rows 1 to 3 are
+            ' Row 0 is always printed, even when its frequency label is blank. Rows 1 to 4 are
             ' printed only when their label is not blank.
             strPrtWidth = 25
             Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
@@ -1938,6 +1941,51 @@ Module Print_Renamed
                 PBox.AppendText(ipwrlevelstr)
                 TextLine = TextLine + 1
             End If
+            If ifreqstrARRAY(4) <> "" Then
+                ipwrlevelstr = ifreqstrARRAY(4)
+                strPrtWidth = 25
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 0)
+                strPrtWidth = 30
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 1)
+                strPrtWidth = 35
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 2)
+                strPrtWidth = 40
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 3)
+                strPrtWidth = 45
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 4)
+                strPrtWidth = 50
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 5)
+                strPrtWidth = 55
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 6)
+                strPrtWidth = 60
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 7)
+                strPrtWidth = 65
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 8)
+                strPrtWidth = 70
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 9)
+                strPrtWidth = 75
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 10)
+                strPrtWidth = 80
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & pot(4, 11)
+                strPrtWidth = 85
+                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                ipwrlevelstr = ipwrlevelstr & (pot(4, 12) & vbCrLf)
+                'output the line
+                PBox.AppendText(ipwrlevelstr)
+                TextLine = TextLine + 1
+            End If
             ' Fills page 2 to 78 lines in the same way, so the encryption section starts on page
             ' 3.
             Do While TextLine < 78
@@ -1982,7 +2030,7 @@ Module Print_Renamed
             For ChanNo = 1 To 32
                 ' Each row pairs key n with key n + 32. For n = 32 the partner is key 64, whose
                 ' status and tag are stored at index 0, so that row is built separately and
-                ' labelled 0.
+                ' labelled 64.
                 If ChanNo = 32 Then
                     outputstring = ChanNo.ToString
                     strPrtWidth = 12
@@ -1993,7 +2041,7 @@ Module Print_Renamed
                     outputstring = outputstring & RadioData.NXDNPrefs.chTXkeyDLP(ChanNo)
                     strPrtWidth = 42
                     Call PadwithSpaces(outputstring, strPrtWidth)
-                    outputstring = outputstring & (0).ToString
+                    outputstring = outputstring & (64).ToString
                     strPrtWidth = 55
                     Call PadwithSpaces(outputstring, strPrtWidth)
                     outputstring = outputstring & BoolActiveInactive(RadioData.NXDNPrefs.stRXCypher(0))
@@ -2169,6 +2217,8 @@ Module Print_Renamed
         ' Print the text
         e.Graphics.DrawString(Mid(PBox.Text, m + 1, charsFitted), myFont, Brushes.Black, _
                            marginbounds, printFormat)
+        myFont.Dispose()
+        printFormat.Dispose()
 
 
         ' Now we know the range of characters available. To print in multiple
