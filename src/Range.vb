@@ -36,7 +36,7 @@ Module Range
         If field.Text = "" Then field.Text = "0"
         thisMax = Val(RadioData.ReadOnlys.RADFRQH) '    ScreenDefs has already converted H125 to MHz.
         thisMin = Val(RadioData.ReadOnlys.RADFRQL)
-        If CDbl(field.Text) > thisMax Or CDbl(field.Text) < thisMin Then
+        If Not IsNumeric(field.Text) OrElse (CDbl(field.Text) > thisMax Or CDbl(field.Text) < thisMin) Then
             field.ForeColor = Color.Red
             MsgBox("Frequency entered is outside the radio's specified range of " & thisMin & " to " & thisMax & " MHz", MsgBoxStyle.Exclamation, "Warning!")
             ' MsgBox is modal, so the red text shows only while the box is open, and the colours
@@ -53,9 +53,9 @@ Module Range
     Public Function CompareMinMax(ByRef field As TextBox) As Boolean
         ParseFieldMinMax(CStr(field.Tag))
         If field.Text = "" Then field.Text = "0"
-        ' Comparing a String with a Double converts the text to a number. Non-numeric text raises
-        ' a conversion error here, and this function has no handler for it.
-        If field.Text > thisMax Then
+        ' Comparing a String with a Double converts the text to a number. Non-numeric text is
+        ' reported as out of range here.
+        If Not IsNumeric(field.Text) OrElse field.Text > thisMax Then
             field.ForeColor = Color.Red
             MsgBox("Value must be between " & thisMin & " and " & thisMax, MsgBoxStyle.Exclamation, "Out of Range!")
             field.ForeColor = Color.Black
