@@ -89,7 +89,7 @@ Partial Public Class frmMain
         Try : MyLength = sender.MaxLength : Catch : MyLength = 0 : End Try
         ' On Return, MaxLength is clamped to the current length so the carriage return cannot be
         ' inserted into the text. The KeyPress handlers restore it from MyLength.
-        If e.KeyCode = Keys.Return Then sender.MaxLength = sender.TextLength
+        If e.KeyCode = Keys.Return AndAlso TypeOf sender Is TextBoxBase Then sender.MaxLength = sender.TextLength
     End Sub
 
     Private Sub rtb_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbKeyTag.KeyPress
@@ -138,6 +138,8 @@ Partial Public Class frmMain
                         Call UpdateDLP()
                         Cursor = Cursors.Default
                     Else
+                        e.Handled = True
+                        sender.MaxLength = MyLength
                         sender.text = OldValue
                     End If
 
@@ -286,7 +288,7 @@ Partial Public Class frmMain
 
     Private Sub rtbRXGN_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbRXGN.Leave
         ' The old value is reformatted so a bare number from the scroll path shows consistently.
-        If sender.Text <> OldValue Then sender.Text = Format(Val(OldValue), "###")
+        If sender.Text <> OldValue Then sender.Text = IIf(Val(OldValue) = 0, "0", Format(Val(OldValue), "###"))
         rtbRXGN.SelectionAlignment = HorizontalAlignment.Center
     End Sub
 
