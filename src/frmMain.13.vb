@@ -171,7 +171,9 @@ Partial Public Class frmMain
             sender.MaxLength = MyLength
             ' The typed text is sent unchanged as the data byte, so it has to be exactly two hex
             ' digits. lbl_Regulator then shows the character it encodes.
-            If SendCmd(ESC & "02" & Com_EEModelReg & sender.text & vbCr, 2, 1) Then
+            If Not sender.text Like "[0-9A-Fa-f][0-9A-Fa-f]" Then
+                MsgBox("Error Writing Data!", 16, "Data Write Error!")
+            ElseIf SendCmd(ESC & "02" & Com_EEModelReg & sender.text & vbCr, 2, 1) Then
                 UpdateDOP()
                 SendCmd(ESC & "04" & vbCr, 1, 1)
                 lbl_Regulator.Visible = True
@@ -375,8 +377,11 @@ Partial Public Class frmMain
             e.KeyChar = vbNullChar
             Afreq = txtAFreqLow.Text
             ' Only the first three characters are stored, one ASCII code per address from
-            ' Com_AFREQ1 to +2. With a shorter text, Mid returns an empty string and Asc throws an
-            ' ArgumentException.
+            ' Com_AFREQ1 to +2. A shorter text is refused before anything is written.
+            If Len(Afreq) < 3 Then
+                MsgBox("Error Writing Data!", 16, "Data Write Error!")
+                Exit Sub
+            End If
             If SendCmd(ESC & "02" & formattedHexint(Com_AFREQ1, 4) & formattedHex(Asc(Mid(Afreq, 1, 1)), 2) & vbCr, 11, 1) Then
             Else
                 MsgBox("Error Writing Data!", 16, "Data Write Error!")
@@ -423,6 +428,10 @@ Partial Public Class frmMain
         If e.KeyChar = Chr(13) Then
             e.KeyChar = vbNullChar
             Afreq = txtAFreqMid.Text
+            If Len(Afreq) < 3 Then
+                MsgBox("Error Writing Data!", 16, "Data Write Error!")
+                Exit Sub
+            End If
             If SendCmd(ESC & "02" & formattedHexint(Com_AFREQ2, 4) & formattedHex(Asc(Mid(Afreq, 1, 1)), 2) & vbCr, 11, 1) Then
             Else
                 MsgBox("Error Writing Data!", 16, "Data Write Error!")
@@ -468,6 +477,10 @@ Partial Public Class frmMain
         If e.KeyChar = Chr(13) Then
             e.KeyChar = vbNullChar
             Afreq = txtAFreqHigh.Text
+            If Len(Afreq) < 3 Then
+                MsgBox("Error Writing Data!", 16, "Data Write Error!")
+                Exit Sub
+            End If
             If SendCmd(ESC & "02" & formattedHexint(Com_AFREQ3, 4) & formattedHex(Asc(Mid(Afreq, 1, 1)), 2) & vbCr, 11, 1) Then
             Else
                 MsgBox("Error Writing Data!", 16, "Data Write Error!")
