@@ -13,7 +13,7 @@ Partial Public Class frmMain
         Dim fProgress As Single
         Dim count As Integer
         Static OFD As New OpenFileDialog()
-        ' The array holds 16384 lines. Reading stops at the first empty line, and the send loop
+        ' The array starts with 16384 lines and grows while reading. Reading stops at the first empty line, and the send loop
         ' below stops at the first empty entry.
         ReDim NewArry(16383) '16k array size
 StartUpgrade:
@@ -64,13 +64,14 @@ StartUpgrade:
 
                     Do
 
+                        If n > UBound(NewArry) Then ReDim Preserve NewArry(n + 16383)
                         NewArry(n) = reader.ReadLine
 
                         If NewArry(n) = "" Then
                             Exit Do
                         End If
                         n = n + 1
-                    Loop Until n > 16383
+                    Loop
 
                     reader.Close()
 
@@ -162,6 +163,7 @@ Try1: 'Send a line of data
                 If (Mid$(Echo, 1, 1) <> "G") And (sMode = "S7") Then ' flash error, ask to retry
                     strT = MsgBox("Error updating firmware. Do you want to retry? (Do not power down radio until you are finished retrying.)", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Firmware Update Error")
                     If strT = 1 Then
+                        SerialPort1.BaudRate = oldBaud
                         GoTo StartUpgrade
                     ElseIf strT = 2 Then ' Cancel
 ' This label is also reached from the Cancel branch above. It restores the saved baud rate and
@@ -237,6 +239,7 @@ AbortUpgrade:
 
             ' Only the first line is read, so the whole encrypted image must sit on one line.
             input = reader.ReadLine
+            reader.Close()
         Else
             Me.Refresh()
             Exit Function
@@ -340,6 +343,7 @@ Next1:
 
 
 Next2:
+        Globals.BootInProcess = False
 
     End Function
 
