@@ -70,7 +70,7 @@ Partial Public Class frmMain
             & " " & Application.CompanyName & ", Inc. " & CompLocation
         Else
             lblcpyrt.Text = My.Application.Info.Copyright _
-            & " " & Application.CompanyName & CompLocation
+            & " " & Application.CompanyName & " " & CompLocation
         End If
         DestRadio.Initialize()
 
