@@ -423,8 +423,8 @@ err_open:           ' error Comm Port has 0 Value so fix it and try again
 
         Dim filenum As Integer
 
-        ' Takes the single character after "COM ", e.g. "COM 3" gives 3.
-        CurrComPort = Mid(sender.Items.Item(0), 5, 1)
+        ' Takes the text after "COM ", e.g. "COM 3" gives 3 and "COM 12" gives 12.
+        CurrComPort = Mid(sender.Items.Item(0), 5)
         CurrFingerCode = "ATE"
         ModelName = "DTXHPNXDN-X60"
         ComSpeed = 38400
