@@ -29,7 +29,7 @@ Partial Public Class frmMain
                 SerialPort1.Read(outbuf1, 0, bytestoread)
 
 
-                For i As Integer = 0 To bytestoread
+                For i As Integer = 0 To bytestoread - 1
                     ' Echo is added to here and is not cleared first, so an "OK" received earlier
                     ' still counts below.
                     Globals.Echo = Globals.Echo & Chr(outbuf1(i))
@@ -137,6 +137,7 @@ Partial Public Class frmMain
 
             Me.Cursor = System.Windows.Forms.Cursors.Default
             Reading = False
+            LoadingFormData = False
             Exit Function
         End If
 
@@ -839,7 +840,7 @@ Partial Public Class frmMain
 
             Case Else
                 rbPwr_Other.Checked = True
-                rtbPower.Enabled = False
+                rtbPower.Enabled = True
                 lbl_Power.Visible = True
                 lbl_Power.Text = Chr(EEModelNum(4))
 
