@@ -165,7 +165,7 @@ Partial Public Class frmMain
         ' Only -137 to -58 is accepted, which are the slider bounds set above.
         If tmptempval > hsHiSq.Maximum Or tmptempval < hsHiSq.Minimum Then
             MsgBox("Carrier Detect On is out of range and must be Set.", MsgBoxStyle.OkOnly, "Carrier Detect Out of Range!")
-            tmptempval = 0
+            tmptempval = hsHiSq.Minimum
         End If
 
 
@@ -179,7 +179,7 @@ Partial Public Class frmMain
         tmptempval = ((65536 - tmptempval) * -1) / 10
         If tmptempval > hsLoSqSet.Maximum Or tmptempval < hsLoSqSet.Minimum Then
             MsgBox("Carrier Detect Off is out of range and must be Set.", MsgBoxStyle.OkOnly, "Carrier Detect Out of Range!")
-            tmptempval = 0
+            tmptempval = hsLoSqSet.Minimum
         End If
 
         hsLoSqSet.Value = tmptempval
