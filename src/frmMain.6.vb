@@ -80,8 +80,8 @@ Partial Public Class frmMain
         Dim Quo625 As Long
         Dim Mod625 As Long
         Dim Mod500 As Long
-        Dim AlignFREQL As Long
-        Dim AlignFREQH As Long
+        Dim AlignFREQL As Double
+        Dim AlignFREQH As Double
         Dim FormattedFrequencyString As String
         Dim JunkBytes As String
         Dim TEMPBAND As String
@@ -204,10 +204,10 @@ Partial Public Class frmMain
         If Mod625 < Mod500 Then
             ' Count of whole 6.25 kHz steps, rounded by CLng; 450.00625 MHz gives 72001.
             AlignFREQL = CLng(Val(JunkBytes) * 1000 / 6.25)
-            AlignFREQL = CLng(AlignFREQL * 6.25 / 1000)
+            AlignFREQL = AlignFREQL * 6.25 / 1000
         Else
             AlignFREQL = CLng(Val(JunkBytes) * 1000 / 5)
-            AlignFREQL = CLng(AlignFREQL * 5 / 1000)
+            AlignFREQL = AlignFREQL * 5 / 1000
         End If
         '********************************************************
         JunkBytes = RadioData.ReadOnlys.RADFRQH
@@ -219,10 +219,10 @@ Partial Public Class frmMain
         Mod500 = WorkingChanFreq - (Quo500 * 500)
         If Mod625 < Mod500 Then
             AlignFREQH = CLng(Val(JunkBytes) * 1000 / 6.25)
-            AlignFREQH = CLng(AlignFREQH * 6.25 / 1000)
+            AlignFREQH = AlignFREQH * 6.25 / 1000
         Else
             AlignFREQH = CLng(Val(JunkBytes) * 1000 / 5)
-            AlignFREQH = CLng(AlignFREQH * 5 / 1000)
+            AlignFREQH = AlignFREQH * 5 / 1000
         End If
         ' The two Super Narrow entries are inserted ahead of the others only when this flag is
         ' set, so the index of every later alignment entry shifts by two with it.
