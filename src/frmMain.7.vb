@@ -49,9 +49,9 @@ ZeroTag:
 AddDecimal:
                 ' Pads the digits on the right to nine: three MHz digits and six fractional ones.
                 ' For example, 155.25 gives "15525", then "155250000", then 155.25 MHz.
-                If Len(CleanVal) <> 9 Then GoTo ZeroTag
+                If Len(CleanVal) < 9 Then GoTo ZeroTag
 ScaleValue:
-                CleanVal = CleanVal / 1000000
+                CleanVal = Str(CleanVal / 1000000)
 
                 ' 1 is the MsgBoxResult value for OK, so the entry is accepted unless the warning
                 ' is cancelled.
@@ -82,9 +82,9 @@ ScaleValue:
                         If IntDiff <= SimpDiff Then
                             ' The rounding works on the entered MHz value without the 75 Hz
                             ' offset. The offset only decides which grid is used.
-                            sender.Text = Format(Math.Round(0.003125 * Math.Round(CleanVal / 0.003125, 0), 6), "###.000000")
+                            sender.Text = Format(Math.Round(0.003125 * Math.Round(Val(CleanVal) / 0.003125, 0), 6), "###.000000")
                         Else
-                            sender.Text = Format(Math.Round(0.0025 * Math.Round(CleanVal / 0.0025, 0), 5), "###.000000")
+                            sender.Text = Format(Math.Round(0.0025 * Math.Round(Val(CleanVal) / 0.0025, 0), 5), "###.000000")
                         End If
                         'Sets the Rx tag freq if Legacy model
                     Else
@@ -96,9 +96,9 @@ ScaleValue:
                         SimpDiff = ScaledTestValue - (SimpScaled * 5000)
                         ' On a tie the 6.25 kHz grid is preferred.
                         If IntDiff <= SimpDiff Then
-                            sender.Text = Format(Math.Round(0.00625 * Math.Round(CleanVal / 0.00625, 0), 5), "###.000000")
+                            sender.Text = Format(Math.Round(0.00625 * Math.Round(Val(CleanVal) / 0.00625, 0), 5), "###.000000")
                         Else
-                            sender.Text = Format(Math.Round(0.005 * Math.Round(CleanVal / 0.005, 0), 5), "###.000000")
+                            sender.Text = Format(Math.Round(0.005 * Math.Round(Val(CleanVal) / 0.005, 0), 5), "###.000000")
                         End If
                     End If
                     sender.SelectionAlignment = HorizontalAlignment.Center
