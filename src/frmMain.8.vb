@@ -146,15 +146,16 @@ Partial Public Class frmMain
                     If cmbPwrTblFreq.Text = "Not Selected or Add" Or cmbPwrTblPwrLvl.Text = "Not Selected or Add" Then
                         MsgBox("No Frequency or Power Level Selected!", MsgBoxStyle.OkOnly, "Setup Error")
                     Else
+                        Dim PotVal As Integer = CInt(rtbPwrTblPot.Text)
                         hsPwrTblPot.Enabled = True
                         If TempRamChan = 0 Then
                             TempRamChan = 1
                         End If
                         ' Order: frequency first, then the transmit command, then the pot value.
-                        ' Empty or non-numeric pot text makes CInt throw before "*46" is sent.
+                        ' Empty or non-numeric pot text makes CInt throw before anything is sent.
                         SendCmd("*09" & PwrTblFreq(cmbPwrTblFreq.SelectedIndex) & "t" & vbCr, 15, 2)
                         SendCmd("*13" & vbCr, 5, 1)
-                        SendCmd("*46" & formattedHexint(CInt(rtbPwrTblPot.Text), 2) & vbCr, 1, 1)
+                        SendCmd("*46" & formattedHexint(PotVal, 2) & vbCr, 1, 1)
                         cmdTX_RX.Text = "Transmitting"
                         cmdTX_RX.BackColor = Color.Red
                         ' Frequency and power level are locked while transmitting and unlocked on
@@ -240,9 +241,7 @@ Partial Public Class frmMain
         If Splash Then
             'Do Nothing
         Else
-            ' This is sent before the dialog, so it has already gone out even if the close is then
-            ' cancelled.
-            SendCmd("*00" & vbCr, 0, 8) 'Leave set up screen
+            ' The leave set up command is sent only once the close is confirmed.
             Me.Cursor = Cursors.Default
 
             response = diaNormExit.ShowDialog
@@ -250,8 +249,10 @@ Partial Public Class frmMain
             ' OK saves and closes, Yes closes without saving, and any other answer keeps the form
             ' open.
             If response = DialogResult.OK Then
+                SendCmd("*00" & vbCr, 0, 8) 'Leave set up screen
                 SaveCFG()
             ElseIf response = DialogResult.Yes Then
+                SendCmd("*00" & vbCr, 0, 8) 'Leave set up screen
             Else
                 e.Cancel = True
             End If
