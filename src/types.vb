@@ -366,7 +366,7 @@ Module types
     Public Function TableFreqStr(Index)
         Dim QCIndex As Byte
 
-        QCIndex = BcdToBin(RadioData.ChanStruct(Index, 1) - 1)
+        QCIndex = BcdToBin(RadioData.ChanStruct(Index, 1)) - 1
         TableFreqStr = FormatFreq(RadioData.FreqTable(QCIndex))
 
     End Function
@@ -393,12 +393,13 @@ Module types
         ' Keeps nine bits, which is three octal digits up to 777, so higher bits are dropped
         ' before comparing.
         code = code And &H1FFS
-        a = 0 ' leave the None code alone
-        ' The last three characters of the entry are read as octal. A non-octal ending throws, as
-        ' no error handler is set here.
-        If Convert.ToInt32(Trim(Right(RadioData.QCTable(a), 3)), 8) = code Then
-            Return a
-        End If
+        For a = 1 To UBound(RadioData.QCTable) ' leave the None code alone
+            ' The last three characters of the entry are read as octal. A non-octal ending throws, as
+            ' no error handler is set here.
+            If Convert.ToInt32(Trim(Right(RadioData.QCTable(a), 3)), 8) = code Then
+                Return a
+            End If
+        Next
         MsgBox("DQC code not found in standard list.  Will be set to 'None'!")
         Return 0
     End Function
