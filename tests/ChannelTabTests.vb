@@ -18,6 +18,10 @@ Public Class ChannelTabTests
         Assert.Contains(Messages, Function(m) m.Contains("The frequency is out of band"))
         Assert.Equal("452.500000", UI(Function() Form.rtbTXFreq_2.Text))
         Assert.Equal("452500000", Record(1, 0, 9))
+        ' Ten digits are 4525 MHz, out of band, and the entry ends.
+        Answers.Enqueue(DialogResult.Cancel)
+        Type(Form.rtbTXFreq_2, "452.5000000", "rtbTXFreq_2_KeyPress", "rtbTXFreq_2_Enter")
+        Assert.Equal("452.500000", UI(Function() Form.rtbTXFreq_2.Text))
     End Sub
 
     <Fact>

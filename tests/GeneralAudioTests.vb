@@ -20,11 +20,26 @@ Public Class GeneralAudioTests
         UI(Sub() Form.rbUart38400.Checked = True)
         Assert.Equal(0, CInt(Radio.Image(&H1F35)))
         Assert.Equal(38400, Globals.ComSpeed)
+        ' A modem that does not answer keeps its speed, and so do the port and the button.
+        Dim silent As New RadioStandIn.Radio(2, Folder, DefaultImage, "unused.cfg")
+        Globals.CurrComPort = 2
+        Try
+            UI(Sub() SetSerialPort(38400))
+            Answers.Enqueue(DialogResult.Yes)
+            UI(Sub() Form.rbUart9600.Checked = True)
+            Assert.True(UI(Function() Form.rbUart38400.Checked))
+            Assert.Equal(38400, UI(Function() Form.SerialPort1.BaudRate))
+            Assert.Equal(38400, Globals.ComSpeed)
+        Finally
+            Globals.CurrComPort = 1
+            UI(Sub() SetSerialPort(38400))
+        End Try
     End Sub
 
     <Fact>
     Public Sub AudioSettingsGoToTheRadioAndTheSavedImage()
         ReadRadio()
+        UI(Sub() Form.GetType().GetMethod("rtb_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {Form.hsNXDNgain, New KeyEventArgs(Keys.Return)}))
         Type(Form.rtbRXGN, "100", "rtbRXGN_KeyPress", "rtbRXGN_Enter")
         Assert.Equal(100, CInt(Radio.Image(&H1D48 + &H3F)))
         Type(Form.rtbHiSq, "-95", "rtbHiSq_KeyPress", "rtbHiSq_Enter")

@@ -56,6 +56,7 @@ Public Class RadioJobTests
             UI(Sub() SetSerialPort(38400))
         End Try
         Assert.Contains(Messages, Function(m) m.Contains("Radio is not detected or radio is busy!"))
+        Assert.False(Globals.LoadingFormData)
         Click("cmdReadRadio_Click")
         Assert.False(Globals.LoadingFormData)
     End Sub
@@ -123,8 +124,10 @@ Public Class RadioJobTests
     Public Sub QuitOffersTheExitDialogAndCancelKeepsTheProgram()
         ReadRadio()
         Answers.Enqueue(DialogResult.Cancel)
+        Dim before As Integer = Sent().Length
         Click("QuitToolStripMenuItem_Click")
         Assert.True(UI(Function() Form.Visible))
+        Assert.DoesNotContain("*00", Sent().Substring(before))
         Assert.Contains(Messages, Function(m) m.StartsWith("Normal Program Exit"))
     End Sub
 End Class
