@@ -106,10 +106,8 @@ Public Class DiaEnterKeyData
         Dim numberbefore As Integer
         Dim cnt As Integer
         '
-        'IXVIRIO-11557
         'Prepare hex string
         '
-        sTemp = ""
         sTemp = ""
         cnt = 0
         '
