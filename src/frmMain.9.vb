@@ -51,7 +51,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Print.Click
-        Print_Renamed.PrintRadioData()
+        PrintReport.PrintRadioData()
     End Sub
 #End Region
 

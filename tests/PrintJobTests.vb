@@ -25,7 +25,7 @@ Public Class PrintJobTests
     ' and without its spaces, which pdftotext lays out its own way.
     Private Sub AssertEveryLine(text As String)
         text = text.Replace(" ", "")
-        For Each line As String In UI(Function() Print_Renamed.PBox.Text).Split(ChrW(10)).Where(Function(l) l.Trim() <> "")
+        For Each line As String In UI(Function() PrintReport.PBox.Text).Split(ChrW(10)).Where(Function(l) l.Trim() <> "")
             Assert.Contains(line.Substring(0, Math.Min(20, line.Length)).Replace(" ", "").Trim(), text)
         Next
     End Sub
@@ -49,12 +49,12 @@ Public Class PrintJobTests
         Dim pdfs As Integer = IO.Directory.GetFiles(pdfFolder).Length
         ' The preview draws its pages before it is closed.
         OnDialog = Sub(f)
-                       Print_Renamed.PrintPreviewDialog1.PrintPreviewControl.Refresh()
+                       PrintReport.PrintPreviewDialog1.PrintPreviewControl.Refresh()
                        f.DialogResult = DialogResult.OK
                    End Sub
         Click("PrintPreview_Click")
         Assert.DoesNotContain(Messages, Function(m) m.Contains("An error occurred while trying to load the document for Print Preview"))
-        Dim report As String = UI(Function() Print_Renamed.PBox.Text)
+        Dim report As String = UI(Function() PrintReport.PBox.Text)
         Assert.Contains("RALREDOR MODEL: IXVIRIO-NXDN-360-GBN6D-M-FIPS", report)
         Assert.Contains("463.750000 Mhz", report)
         Threading.Thread.Sleep(3000)

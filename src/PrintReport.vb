@@ -11,7 +11,7 @@ Imports System.Windows.Forms.Control
 ''' has to fill PBox before a print or preview starts, because pdoc_PrintPage only reads whatever
 ''' text PBox already holds.
 ''' </summary>
-Module Print_Renamed
+Module PrintReport
 
     'When handling multiple pages, this variable holds
     'the index in the Text to start printing from
@@ -2113,21 +2113,21 @@ Module Print_Renamed
         BoolActiveInactive = IIf(var, "Active", "Inactive")
     End Function
     '   PadwithSpaces(sring to pad with spaces, length to pad to)
-    '   purpose: inserts spaces at the end of str_Renamed (helps keeping fields in line)
+    '   purpose: inserts spaces at the end of text (helps keeping fields in line)
 
-    Private Function PadwithSpaces(ByRef str_Renamed As String, ByRef finalLen As Short) As String
+    Private Function PadwithSpaces(ByRef text As String, ByRef finalLen As Short) As String
         Dim i As Short
         Dim strLen As Short
-        strLen = CShort(Len(str_Renamed))
+        strLen = CShort(Len(text))
         ' Appends finalLen - strLen + 1 spaces, so the result is finalLen + 1 characters long and
         ' the next field starts at 0-based position finalLen + 1. For "TX RAN" (6 characters)
         ' padded to 12, i runs from 6 to 12 and adds 7 spaces, giving 13 characters. When the
         ' string is already longer than finalLen the loop does not run: nothing is cut off, and
         ' the next field follows with no space between.
         For i = strLen To finalLen
-            str_Renamed = str_Renamed & " "
+            text = text & " "
         Next i
-        PadwithSpaces = str_Renamed
+        PadwithSpaces = text
     End Function
 
     ' PrintDocument1_PrintPage
