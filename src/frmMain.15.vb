@@ -31,8 +31,8 @@ StartUpgrade:
             If fWareName = "" Then
                 Result = OFD.ShowDialog() 'open Open-File dialog box
             Else
-                ' The value 1 equals DialogResult.OK, so passing a file name skips the dialog.
-                Result = 1
+                ' Passing a file name skips the dialog.
+                Result = DialogResult.OK
             End If
 
             If Result = DialogResult.OK Then 'The user clicks "OK" in the Open-File dialog box
@@ -139,14 +139,14 @@ Try1: 'Send a line of data
                 ' either letter breaks the pass/fail test for that record type.
                 If (Mid$(Echo, 1, 1) <> "g") And (sMode <> "S7") Then ' flash error, ask to retry
                     ' The first failure (ploop = 0) retries by itself after a 1.67 s pause. Each
-                    ' later failure asks the user first. A reply of 1 is OK and 2 is Cancel.
+                    ' later failure asks the user first. A reply of OK retries and Cancel stops.
                     If ploop > 1 Then
                         strT = MsgBox("Error updating firmware. Do you want to retry? (Do not power down radio until you are finished retrying.)", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Firmware Update Error")
                     Else
                         Thread.Sleep(1670)
-                        strT = 1
+                        strT = MsgBoxResult.Ok
                     End If
-                    If strT = 1 Then
+                    If strT = MsgBoxResult.Ok Then
                         ' Every retry adds 15 to ploop, so the per-line wait passed to SendChar
                         ' grows: 20, then 35, then 50 and so on.
                         ploop = ploop + 15
@@ -154,7 +154,7 @@ Try1: 'Send a line of data
                         ' that failed.
                         n = 0 'try again from beginning 
                         GoTo Try1
-                    ElseIf strT = 2 Then ' Cancel
+                    ElseIf strT = MsgBoxResult.Cancel Then
                         GoTo AbortUpgrade
                     End If
                 End If
@@ -162,10 +162,10 @@ Try1: 'Send a line of data
                 'Added check for response by mcu after S7 received.
                 If (Mid$(Echo, 1, 1) <> "G") And (sMode = "S7") Then ' flash error, ask to retry
                     strT = MsgBox("Error updating firmware. Do you want to retry? (Do not power down radio until you are finished retrying.)", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Firmware Update Error")
-                    If strT = 1 Then
+                    If strT = MsgBoxResult.Ok Then
                         SerialPort1.BaudRate = oldBaud
                         GoTo StartUpgrade
-                    ElseIf strT = 2 Then ' Cancel
+                    ElseIf strT = MsgBoxResult.Cancel Then
 ' This label is also reached from the Cancel branch above. It restores the saved baud rate and
 ' clears BootInProcess before leaving. The function result stays True on every path.
 AbortUpgrade:
@@ -224,7 +224,7 @@ AbortUpgrade:
         If fWareName = "" Then
             Result = OFD.ShowDialog() 'open Open-File dialog box
         Else
-            Result = 1
+            Result = DialogResult.OK
         End If
 
         If Result = DialogResult.OK Then 'The user clicks "OK" in the Open-File dialog box
@@ -363,7 +363,7 @@ Next2:
         If fWareName = "" Then
             Result = OFD.ShowDialog() 'open Open-File dialog box
         Else
-            Result = 1
+            Result = DialogResult.OK
         End If
         Dim MaxValue As Integer
         If Result = DialogResult.OK Then 'The user clicks "OK" in the Open-File dialog box

@@ -16,7 +16,7 @@ Partial Public Class frmMain
         Dim IntDiff As Long
         Dim SimpDiff As Long
         Dim i16Temp As Integer
-        Dim VarFrmTxt As String
+        Dim Answer As MsgBoxResult
 
         ' Stays False unless the function reaches its normal end, so every path through CommError
         ' returns False.
@@ -53,16 +53,15 @@ AddDecimal:
 ScaleValue:
                 CleanVal = Str(CleanVal / 1000000)
 
-                ' 1 is the MsgBoxResult value for OK, so the entry is accepted unless the warning
-                ' is cancelled.
-                VarFrmTxt = 1
+                ' The entry is accepted unless the warning is cancelled.
+                Answer = MsgBoxResult.Ok
                 ' Zero is exempt from the band check because it means the channel is being
                 ' cleared.
                 If (Val(CleanVal) < RadioData.ReadOnlys.FREQLOWLIM / 1000000 Or Val(CleanVal) > RadioData.ReadOnlys.FREQHILIM / 1000000) And (Val(CleanVal) <> 0) Then
                     Warnformtxt = "Warning! The frequency is out of band. Using out of band frequencies may reduce the radio's performance or render it inoperative on that channel. Select ""OK"" to use the entered frequency, or ""Cancel""."
-                    VarFrmTxt = MsgBox(Warnformtxt, MsgBoxStyle.OkCancel, "Warning!")
+                    Answer = MsgBox(Warnformtxt, MsgBoxStyle.OkCancel, "Warning!")
                 End If
-                If VarFrmTxt = 1 And Val(CleanVal) > 0 Then
+                If Answer = MsgBoxResult.Ok And Val(CleanVal) > 0 Then
                     'get here if user wants to use the value 
                     'Sets the Rx tag freq if VHF model
                     If VHFmodel Then

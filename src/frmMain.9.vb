@@ -388,15 +388,15 @@ err:
         If rbUart38400.Checked Then
             Dim Response As Integer
             Response = MsgBox("This will change the baud rate that the PC communicates with the modem. It will also update any programming changed since the last time the modem was read. Do you wish to continue?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Modem Protocol")
-            ' 7 is the No result of a Yes/No MsgBox. Reading is raised so that re-checking the
-            ' previous button does not re-enter these handlers and prompt again.
+            ' Reading is raised so that re-checking the previous button does not re-enter these
+            ' handlers and prompt again.
             ' The new baud index is sent while the port is still at the old speed, because the
             ' modem can only understand it there; a modem that does not take it gets the previous
             ' button back, as No does. The port is switched only afterwards, so CommitROM runs at
             ' the new speed.
-            If Response = 7 OrElse Not Comm.SendCmd("*02" & formattedHexint(Com_Ram_modem_baud_rate, 4) & formattedHex(0, 2) & Chr(13), 10, 2) Then
+            If Response = MsgBoxResult.No OrElse Not Comm.SendCmd("*02" & formattedHexint(Com_Ram_modem_baud_rate, 4) & formattedHex(0, 2) & Chr(13), 10, 2) Then
                 Me.Cursor = Cursors.Default
-                If Response <> 7 Then MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
+                If Response <> MsgBoxResult.No Then MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
                 'reset baud rate back to previus setting
                 Reading = True
                 ' ModemBaudRate indexes 0 to 4 map to 38400, 19200, 9600, 4800 and 2400. The same
@@ -427,9 +427,9 @@ err:
         If rbUart19200.Checked Then
             Dim Response As Integer
             Response = MsgBox("This will change the baud rate that the PC communicates with the modem. It will also update any programming changed since the last time the modem was read. Do you wish to continue?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Modem Protocol")
-            If Response = 7 OrElse Not Comm.SendCmd("*02" & formattedHexint(Com_Ram_modem_baud_rate, 4) & formattedHex(1, 2) & Chr(13), 10, 2) Then
+            If Response = MsgBoxResult.No OrElse Not Comm.SendCmd("*02" & formattedHexint(Com_Ram_modem_baud_rate, 4) & formattedHex(1, 2) & Chr(13), 10, 2) Then
                 Me.Cursor = Cursors.Default
-                If Response <> 7 Then MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
+                If Response <> MsgBoxResult.No Then MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
                 'reset baud rate back to previus setting
                 Reading = True
                 Select Case RadioData.ModemPrefs.ModemBaudRate
@@ -458,9 +458,9 @@ err:
         If rbUart9600.Checked Then
             Dim Response As Integer
             Response = MsgBox("This will change the baud rate that the PC communicates with the modem. It will also update any programming changed since the last time the modem was read. Do you wish to continue?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Modem Protocol")
-            If Response = 7 OrElse Not Comm.SendCmd("*02" & formattedHexint(Com_Ram_modem_baud_rate, 4) & formattedHex(2, 2) & Chr(13), 10, 2) Then
+            If Response = MsgBoxResult.No OrElse Not Comm.SendCmd("*02" & formattedHexint(Com_Ram_modem_baud_rate, 4) & formattedHex(2, 2) & Chr(13), 10, 2) Then
                 Me.Cursor = Cursors.Default
-                If Response <> 7 Then MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
+                If Response <> MsgBoxResult.No Then MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
                 'reset baud rate back to previus setting
                 Reading = True
                 Select Case RadioData.ModemPrefs.ModemBaudRate
@@ -489,9 +489,9 @@ err:
         If rbUart4800.Checked Then
             Dim Response As Integer
             Response = MsgBox("This will change the baud rate that the PC communicates with the modem. It will also update any programming changed since the last time the modem was read. Do you wish to continue?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Modem Protocol")
-            If Response = 7 OrElse Not Comm.SendCmd("*02" & formattedHexint(Com_Ram_modem_baud_rate, 4) & formattedHex(3, 2) & Chr(13), 10, 2) Then
+            If Response = MsgBoxResult.No OrElse Not Comm.SendCmd("*02" & formattedHexint(Com_Ram_modem_baud_rate, 4) & formattedHex(3, 2) & Chr(13), 10, 2) Then
                 Me.Cursor = Cursors.Default
-                If Response <> 7 Then MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
+                If Response <> MsgBoxResult.No Then MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
                 'reset baud rate back to previus setting
                 Reading = True
                 Select Case RadioData.ModemPrefs.ModemBaudRate
@@ -520,9 +520,9 @@ err:
         If rbUart2400.Checked Then
             Dim Response As Integer
             Response = MsgBox("This will change the baud rate that the PC communicates with the modem. It will also update any programming changed since the last time the modem was read. Do you wish to continue?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Modem Protocol")
-            If Response = 7 OrElse Not Comm.SendCmd("*02" & formattedHexint(Com_Ram_modem_baud_rate, 4) & formattedHex(4, 2) & Chr(13), 10, 2) Then
+            If Response = MsgBoxResult.No OrElse Not Comm.SendCmd("*02" & formattedHexint(Com_Ram_modem_baud_rate, 4) & formattedHex(4, 2) & Chr(13), 10, 2) Then
                 Me.Cursor = Cursors.Default
-                If Response <> 7 Then MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
+                If Response <> MsgBoxResult.No Then MsgBox("Error Writing Data!", MsgBoxStyle.Critical, "Data Write Error!")
                 'reset baud rate back to previus setting
                 Reading = True
                 Select Case RadioData.ModemPrefs.ModemBaudRate
