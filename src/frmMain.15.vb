@@ -118,7 +118,7 @@ StartUpgrade:
             Do While NewArry(n) <> ""
 
                 Dim sMode As String
-                Dim strT As Integer
+                Dim RetryAnswer As Integer
                 Dim wParam As Integer
                 Dim iwParam As Integer
                 sMode = Mid$(NewArry(n), 1, 2)
@@ -141,12 +141,12 @@ Try1: 'Send a line of data
                     ' The first failure (ploop = 0) retries by itself after a 1.67 s pause. Each
                     ' later failure asks the user first. A reply of OK retries and Cancel stops.
                     If ploop > 1 Then
-                        strT = MsgBox("Error updating firmware. Do you want to retry? (Do not power down radio until you are finished retrying.)", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Firmware Update Error")
+                        RetryAnswer = MsgBox("Error updating firmware. Do you want to retry? (Do not power down radio until you are finished retrying.)", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Firmware Update Error")
                     Else
                         Thread.Sleep(1670)
-                        strT = MsgBoxResult.Ok
+                        RetryAnswer = MsgBoxResult.Ok
                     End If
-                    If strT = MsgBoxResult.Ok Then
+                    If RetryAnswer = MsgBoxResult.Ok Then
                         ' Every retry adds 15 to ploop, so the per-line wait passed to SendChar
                         ' grows: 20, then 35, then 50 and so on.
                         ploop = ploop + 15
@@ -154,18 +154,18 @@ Try1: 'Send a line of data
                         ' that failed.
                         n = 0 'try again from beginning 
                         GoTo Try1
-                    ElseIf strT = MsgBoxResult.Cancel Then
+                    ElseIf RetryAnswer = MsgBoxResult.Cancel Then
                         GoTo AbortUpgrade
                     End If
                 End If
 
                 'Added check for response by mcu after S7 received.
                 If (Mid$(Echo, 1, 1) <> "G") And (sMode = "S7") Then ' flash error, ask to retry
-                    strT = MsgBox("Error updating firmware. Do you want to retry? (Do not power down radio until you are finished retrying.)", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Firmware Update Error")
-                    If strT = MsgBoxResult.Ok Then
+                    RetryAnswer = MsgBox("Error updating firmware. Do you want to retry? (Do not power down radio until you are finished retrying.)", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Firmware Update Error")
+                    If RetryAnswer = MsgBoxResult.Ok Then
                         SerialPort1.BaudRate = oldBaud
                         GoTo StartUpgrade
-                    ElseIf strT = MsgBoxResult.Cancel Then
+                    ElseIf RetryAnswer = MsgBoxResult.Cancel Then
 ' This label is also reached from the Cancel branch above. It restores the saved baud rate and
 ' clears BootInProcess before leaving. The function result stays True on every path.
 AbortUpgrade:

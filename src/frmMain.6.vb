@@ -83,7 +83,7 @@ Partial Public Class frmMain
         Dim AlignFREQL As Double
         Dim AlignFREQH As Double
         Dim FormattedFrequencyString As String
-        Dim JunkBytes As String
+        Dim EdgeFreq As String
         Dim TEMPBAND As String
         Dim ChanIndex As Short
 
@@ -189,11 +189,11 @@ Partial Public Class frmMain
         'Add the Frequency Selection Items
         'First calculate the 5 and 6.25 Values
 
-        JunkBytes = RadioData.ReadOnlys.RADFRQL
+        EdgeFreq = RadioData.ReadOnlys.RADFRQL
         ' RADFRQL is a frequency in MHz. Multiplying by 100000 gives units of 10 Hz, so the 625
         ' and 500 divisors below are 6.25 kHz and 5 kHz steps. The added 75 is included before
         ' both remainders are taken.
-        WorkingChanFreq = CType((Val(JunkBytes) * 1000 * 100) + 75, Long)
+        WorkingChanFreq = CType((Val(EdgeFreq) * 1000 * 100) + 75, Long)
         Quo625 = WorkingChanFreq \ 625
         Quo500 = WorkingChanFreq \ 500
         Mod625 = WorkingChanFreq - (Quo625 * 625)
@@ -203,25 +203,25 @@ Partial Public Class frmMain
         ' "450.0" gives 75 against both and falls to 5 kHz.
         If Mod625 < Mod500 Then
             ' Count of whole 6.25 kHz steps, rounded by CLng; 450.00625 MHz gives 72001.
-            AlignFREQL = CLng(Val(JunkBytes) * 1000 / 6.25)
+            AlignFREQL = CLng(Val(EdgeFreq) * 1000 / 6.25)
             AlignFREQL = AlignFREQL * 6.25 / 1000
         Else
-            AlignFREQL = CLng(Val(JunkBytes) * 1000 / 5)
+            AlignFREQL = CLng(Val(EdgeFreq) * 1000 / 5)
             AlignFREQL = AlignFREQL * 5 / 1000
         End If
         '********************************************************
-        JunkBytes = RadioData.ReadOnlys.RADFRQH
+        EdgeFreq = RadioData.ReadOnlys.RADFRQH
         ' Same raster choice as the lower edge, applied to RADFRQH.
-        WorkingChanFreq = CType((Val(JunkBytes) * 1000 * 100) + 75, Long)
+        WorkingChanFreq = CType((Val(EdgeFreq) * 1000 * 100) + 75, Long)
         Quo625 = WorkingChanFreq \ 625
         Quo500 = WorkingChanFreq \ 500
         Mod625 = WorkingChanFreq - (Quo625 * 625)
         Mod500 = WorkingChanFreq - (Quo500 * 500)
         If Mod625 < Mod500 Then
-            AlignFREQH = CLng(Val(JunkBytes) * 1000 / 6.25)
+            AlignFREQH = CLng(Val(EdgeFreq) * 1000 / 6.25)
             AlignFREQH = AlignFREQH * 6.25 / 1000
         Else
-            AlignFREQH = CLng(Val(JunkBytes) * 1000 / 5)
+            AlignFREQH = CLng(Val(EdgeFreq) * 1000 / 5)
             AlignFREQH = AlignFREQH * 5 / 1000
         End If
         ' The two Super Narrow entries are inserted ahead of the others only when this flag is

@@ -258,6 +258,6 @@ Partial Public Class frmMain
             End If
         End If
     End Sub
-    Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewAboutToolStripMenuItem.Click
+    Private Sub ViewAboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewAboutToolStripMenuItem.Click
     End Sub
 End Class
