@@ -288,7 +288,7 @@ Partial Public Class frmMain
 
     Private Sub rtbRXGN_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbRXGN.Leave
         ' The old value is reformatted so a bare number from the scroll path shows consistently.
-        If sender.Text <> OldValue Then sender.Text = IIf(Val(OldValue) = 0, "0", Format(Val(OldValue), "###"))
+        If sender.Text <> OldValue Then sender.Text = Format(Val(OldValue), "##0")
         rtbRXGN.SelectionAlignment = HorizontalAlignment.Center
     End Sub
 

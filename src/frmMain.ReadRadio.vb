@@ -23,8 +23,8 @@ Partial Public Class frmMain
             If bytestoread > 0 Then
 
 
-                ' Dim x(n) gives indices 0 to n, so this loop's upper bound stays inside the
-                ' array.
+                ' Dim x(n) gives indices 0 to n, one more than the bytes read; only those bytes
+                ' are added.
                 Dim outbuf1(bytestoread) As Byte
                 SerialPort1.Read(outbuf1, 0, bytestoread)
 
