@@ -1745,8 +1745,9 @@ Module PrintReport
                 For j = 0 To 12
                     ' This loop has to run after both loops above, because it reads LastPower and
                     ' LastFreq. A zero inside the filled area prints as "0" and a zero outside it
-                    ' prints blank. Both comparisons include the last index. With LastPower = 5 and LastFreq =
-                    ' 2, zeros at (1, 3), (2, 3) and (1, 5) print 0, while zeros at (3, 3) and (1, 6) print blank.
+                    ' prints blank. Both comparisons include the last index. With LastPower = 5 and
+                    ' LastFreq = 2, zeros at (1, 3), (2, 3) and (1, 5) print 0, while zeros at (3, 3) and
+                    ' (1, 6) print blank.
                     If PwrTblPot(i, j) = 0 Then
                         If j <= LastPower And i <= LastFreq Then
                             pot(i, j) = "0"

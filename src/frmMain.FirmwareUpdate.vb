@@ -13,8 +13,8 @@ Partial Public Class frmMain
         Dim fProgress As Single
         Dim count As Integer
         Static OFD As New OpenFileDialog()
-        ' The array starts with 16384 lines and grows while reading. Reading stops at the first empty line, and the send loop
-        ' below stops at the first empty entry.
+        ' The array starts with 16384 lines and grows while reading. Reading stops at the first empty
+        ' line, and the send loop below stops at the first empty entry.
         ReDim NewArry(16383) '16k array size
 StartUpgrade:
         Do
