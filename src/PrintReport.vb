@@ -1807,186 +1807,53 @@ Module PrintReport
             'output the line
             PBox.AppendText(ipwrlevelstr)
             TextLine = TextLine + 1
-            If ifreqstrARRAY(1) <> "" Then
-                ipwrlevelstr = ifreqstrARRAY(1)
-                strPrtWidth = 25
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 0)
-                strPrtWidth = 30
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 1)
-                strPrtWidth = 35
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 2)
-                strPrtWidth = 40
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 3)
-                strPrtWidth = 45
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 4)
-                strPrtWidth = 50
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 5)
-                strPrtWidth = 55
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 6)
-                strPrtWidth = 60
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 7)
-                strPrtWidth = 65
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 8)
-                strPrtWidth = 70
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 9)
-                strPrtWidth = 75
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 10)
-                strPrtWidth = 80
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(1, 11)
-                strPrtWidth = 85
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & (pot(1, 12) & vbCrLf)
-                'output the line
-                PBox.AppendText(ipwrlevelstr)
-                TextLine = TextLine + 1
-            End If
-            If ifreqstrARRAY(2) <> "" Then
-                ipwrlevelstr = ifreqstrARRAY(2)
-                strPrtWidth = 25
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 0)
-                strPrtWidth = 30
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 1)
-                strPrtWidth = 35
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 2)
-                strPrtWidth = 40
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 3)
-                strPrtWidth = 45
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 4)
-                strPrtWidth = 50
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 5)
-                strPrtWidth = 55
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 6)
-                strPrtWidth = 60
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 7)
-                strPrtWidth = 65
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 8)
-                strPrtWidth = 70
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 9)
-                strPrtWidth = 75
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 10)
-                strPrtWidth = 80
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(2, 11)
-                strPrtWidth = 85
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & (pot(2, 12) & vbCrLf)
-                'output the line
-                PBox.AppendText(ipwrlevelstr)
-                TextLine = TextLine + 1
-            End If
-            If ifreqstrARRAY(3) <> "" Then
-                ipwrlevelstr = ifreqstrARRAY(3)
-                strPrtWidth = 25
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 0)
-                strPrtWidth = 30
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 1)
-                strPrtWidth = 35
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 2)
-                strPrtWidth = 40
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 3)
-                strPrtWidth = 45
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 4)
-                strPrtWidth = 50
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 5)
-                strPrtWidth = 55
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 6)
-                strPrtWidth = 60
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 7)
-                strPrtWidth = 65
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 8)
-                strPrtWidth = 70
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 9)
-                strPrtWidth = 75
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 10)
-                strPrtWidth = 80
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(3, 11)
-                strPrtWidth = 85
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & (pot(3, 12) & vbCrLf)
-                'output the line
-                PBox.AppendText(ipwrlevelstr)
-                TextLine = TextLine + 1
-            End If
-            If ifreqstrARRAY(4) <> "" Then
-                ipwrlevelstr = ifreqstrARRAY(4)
-                strPrtWidth = 25
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 0)
-                strPrtWidth = 30
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 1)
-                strPrtWidth = 35
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 2)
-                strPrtWidth = 40
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 3)
-                strPrtWidth = 45
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 4)
-                strPrtWidth = 50
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 5)
-                strPrtWidth = 55
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 6)
-                strPrtWidth = 60
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 7)
-                strPrtWidth = 65
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 8)
-                strPrtWidth = 70
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 9)
-                strPrtWidth = 75
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 10)
-                strPrtWidth = 80
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & pot(4, 11)
-                strPrtWidth = 85
-                Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
-                ipwrlevelstr = ipwrlevelstr & (pot(4, 12) & vbCrLf)
-                'output the line
-                PBox.AppendText(ipwrlevelstr)
-                TextLine = TextLine + 1
-            End If
+            For i = 1 To 4
+                If ifreqstrARRAY(i) <> "" Then
+                    ipwrlevelstr = ifreqstrARRAY(i)
+                    strPrtWidth = 25
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 0)
+                    strPrtWidth = 30
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 1)
+                    strPrtWidth = 35
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 2)
+                    strPrtWidth = 40
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 3)
+                    strPrtWidth = 45
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 4)
+                    strPrtWidth = 50
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 5)
+                    strPrtWidth = 55
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 6)
+                    strPrtWidth = 60
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 7)
+                    strPrtWidth = 65
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 8)
+                    strPrtWidth = 70
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 9)
+                    strPrtWidth = 75
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 10)
+                    strPrtWidth = 80
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & pot(i, 11)
+                    strPrtWidth = 85
+                    Call PadwithSpaces(ipwrlevelstr, strPrtWidth)
+                    ipwrlevelstr = ipwrlevelstr & (pot(i, 12) & vbCrLf)
+                    'output the line
+                    PBox.AppendText(ipwrlevelstr)
+                    TextLine = TextLine + 1
+                End If
+            Next i
             ' Fills page 2 to 78 lines in the same way, so the encryption section starts on page
             ' 3.
             Do While TextLine < 78
