@@ -21,19 +21,13 @@ Public Class GeneralAudioTests
         Assert.Equal(0, CInt(Radio.Image(&H1F35)))
         Assert.Equal(38400, Globals.ComSpeed)
         ' A modem that does not answer keeps its speed, and so do the port and the button.
-        Dim silent As New RadioStandIn.Radio(2, Folder, DefaultImage, "unused.cfg")
-        Globals.CurrComPort = 2
-        Try
-            UI(Sub() SetSerialPort(38400))
-            Answers.Enqueue(DialogResult.Yes)
-            UI(Sub() Form.rbUart9600.Checked = True)
-            Assert.True(UI(Function() Form.rbUart38400.Checked))
-            Assert.Equal(38400, UI(Function() Form.SerialPort1.BaudRate))
-            Assert.Equal(38400, Globals.ComSpeed)
-        Finally
-            Globals.CurrComPort = 1
-            UI(Sub() SetSerialPort(38400))
-        End Try
+        OnSilentPort(Sub()
+                         Answers.Enqueue(DialogResult.Yes)
+                         UI(Sub() Form.rbUart9600.Checked = True)
+                         Assert.True(UI(Function() Form.rbUart38400.Checked))
+                         Assert.Equal(38400, UI(Function() Form.SerialPort1.BaudRate))
+                         Assert.Equal(38400, Globals.ComSpeed)
+                     End Sub)
     End Sub
 
     <Fact>

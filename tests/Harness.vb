@@ -134,6 +134,20 @@ Module Harness
         target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, {If(sender, target), EventArgs.Empty})
     End Sub
 
+    ' Runs work with the program on COM2, where a stand-in takes what is sent and answers
+    ' nothing, then puts the program back on the radio's port.
+    Public Sub OnSilentPort(work As Action)
+        Dim silent As New RadioStandIn.Radio(2, Folder, DefaultImage, "unused.cfg")
+        OBVOMEX.Globals.CurrComPort = 2
+        Try
+            UI(Sub() OBVOMEX.SetSerialPort(38400))
+            work()
+        Finally
+            OBVOMEX.Globals.CurrComPort = 1
+            UI(Sub() OBVOMEX.SetSerialPort(38400))
+        End Try
+    End Sub
+
     ' Reads the radio from the splash's Read Radio, once; the port is open after it, as the
     ' splash leaves it.
     Public Sub ReadRadio()

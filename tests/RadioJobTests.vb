@@ -46,15 +46,7 @@ Public Class RadioJobTests
     <Fact>
     Public Sub ReadRadioWithNoRadioAnsweringSaysSo()
         ReadRadio()
-        Dim silent As New RadioStandIn.Radio(2, Folder, DefaultImage, "unused.cfg")
-        Globals.CurrComPort = 2
-        Try
-            UI(Sub() SetSerialPort(38400))
-            Click("cmdReadRadio_Click")
-        Finally
-            Globals.CurrComPort = 1
-            UI(Sub() SetSerialPort(38400))
-        End Try
+        OnSilentPort(Sub() Click("cmdReadRadio_Click"))
         Assert.Contains(Messages, Function(m) m.Contains("Radio is not detected or radio is busy!"))
         Assert.False(Globals.LoadingFormData)
         Click("cmdReadRadio_Click")
