@@ -2166,6 +2166,7 @@ oops:
         frmMain.SerialPort1.Handshake = IO.Ports.Handshake.None
         Try
             frmMain.SerialPort1.Open()
+            SetSerialPort = True
         Catch ex As Exception
             frmMain.SerialPort1.Close()
             MessageBox.Show(ex.Message)
