@@ -1569,7 +1569,7 @@ oops:
                     End If
 
                 Else
-                    TEMP = Chr(EEModelNum(0))
+                    TEMP = Chr(EEModelNum(1))
                     Model = Model & TEMP
                     If HighPower Then
                         FreqToolTipText = "VHF 165 " & TEMP & "-Band "
