@@ -916,8 +916,8 @@ oops:
     End Sub
     ''' <summary>
     ''' Requests the image with *08, waiting up to 8 s for 1056 bytes, and stores it from
-    ''' inBuf(7015) onward. On Error Resume Next makes the result always True, so a short reply is
-    ''' not reported here.
+    ''' inBuf(7015) onward. A failed ping or a short reply returns False and leaves inBuf as it
+    ''' was.
     ''' </summary>
     Public Function ListenForAllData() As Boolean
         Dim cnt As Integer
@@ -925,7 +925,7 @@ oops:
 
         Thread.Sleep(2)
         On Error Resume Next 'If the user presses the BREAK key, the program fail, This prevents it.
-        SendCmd("*08" + Chr(13), 1056, 8)
+        If Not SendCmd("*08" + Chr(13), 1056, 8) Then Exit Function
 
         ' Up to two leading CR or LF characters are dropped.
         If Left(Echo, 1) = Chr(13) Or Left(Echo, 1) = Chr(10) Then

@@ -49,6 +49,9 @@ Public Class RadioJobTests
         OnSilentPort(Sub() Click("cmdReadRadio_Click"))
         Assert.Contains(Messages, Function(m) m.Contains("Radio is not detected or radio is busy!"))
         Assert.False(Globals.LoadingFormData)
+        Dim image() As Byte = CType(Globals.inBuf.Clone(), Byte())
+        OnSilentPort(Sub() Assert.False(UI(Function() ListenForAllData())))
+        Assert.Equal(image, Globals.inBuf)
         Click("cmdReadRadio_Click")
         Assert.False(Globals.LoadingFormData)
     End Sub
