@@ -589,9 +589,9 @@ Partial Public Class frmMain
                 holdType = "01"
                 holdCust = CustDevA
                 offset = Com_EE_DeviationOffset
-                ' Analog per-channel values get the same &H100 offset as the analog high-end
-                ' value. Narrow values are sent without an offset.
-                ADEV = currAlignmentData.DEVIATIONA(i) + &H100
+                ' Per-channel values go as two hex digits without an offset; the type ("01" or
+                ' "04") names the mode, as in the per-channel boxes.
+                ADEV = currAlignmentData.DEVIATIONA(i)
             End If
             If AlignBandWidth = 1 Then
                 holdType = "04"

@@ -27,6 +27,11 @@ Public Class AlignmentTests
         Type(Form.rtbABALL, "125", "rtbAbalL_KeyPress", "rtbABALL_Enter")
         Assert.Equal(125, Radio.Image(&H1CF6))
         Assert.Equal(Radio.Image(&H1D48 + &H34), types.currAlignmentData.MODBAL(0))
+        Type(Form.rtbDevACh2, "98", "rtbDevACh_KeyPress", "rtbDevACh_Enter")
+        UI(Sub() Form.cmbSelectChan.SelectedIndex = 8)
+        Dim before As Integer = Sent().Length
+        Type(Form.rtbADEVH, "110", "rtbADEVH_KeyPress", "rtbADEVH_Enter")
+        Assert.Contains("*2001621" & vbCr, Sent().Substring(before))
         LeaveAlignment()
     End Sub
 
