@@ -692,6 +692,7 @@ NXDNErr:
     Private Sub cmbPwrTblPwrLvl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPwrTblPwrLvl.SelectedIndexChanged
         ' Update Secipe and Select Cnhannel boxes if Reading flag isn't set
         If Reading = False Then
+            If cmbPwrTblFreq.SelectedIndex < 0 Then cmbPwrTblFreq.SelectedIndex = LastFreq + 1
             'Load tuning student parameters for this frequency and power level
             rtbPwrTblPot.Text = CStr(PwrTblPot(cmbPwrTblFreq.SelectedIndex, cmbPwrTblPwrLvl.SelectedIndex))
             rtbPwrTblPot.SelectionAlignment = HorizontalAlignment.Center

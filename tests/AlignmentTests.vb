@@ -107,6 +107,14 @@ Public Class AlignmentTests
         UI(Sub() Form.cmbPwrTblFreq.SelectedIndex = 0)
         Type(Form.cmbPwrTblFreq, "0", "cmbPwrTblFreq_KeyPress")
         Assert.Equal({460000000, 465000000, 0}, {0, 4, 8}.Select(Function(o) BitConverter.ToInt32(Radio.Image, &H1EF0 + o)))
+        ' Typing into the Frequency box leaves it with no item selected and raises no event.
+        UI(Sub()
+               Globals.Reading = True
+               Form.cmbPwrTblFreq.SelectedIndex = -1
+               Globals.Reading = False
+           End Sub)
+        UI(Sub() Form.cmbPwrTblPwrLvl.SelectedIndex = 1)
+        Assert.Equal("Not Selected or Add", UI(Function() Form.cmbPwrTblFreq.Text))
         Dim grid As DataGridView = Form.dgvPwrPot
         Assert.True(UI(Function() grid.RowHeadersWidth > TextRenderer.MeasureText("455000000", grid.Font).Width))
         Assert.True(UI(Function() grid.Columns(2).Width > TextRenderer.MeasureText("100", grid.Font).Width))
